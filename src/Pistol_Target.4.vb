@@ -225,6 +225,172 @@ Partial Public Class Pistol_Target
     End Sub
 
     ''' <summary>
+    ''' Draws the live aim on a fresh face in PictureBox1: a red cross at the newest sample and, when
+    ''' 表示 is True, the trace through the samples before it, over the range and in the colours of
+    ''' 軌跡再表示 for the chosen display time. The sample k back stands in for Kiseki index k.
+    ''' </summary>
+    Private Sub 軌跡表示(ByVal tokuten As Decimal, ByVal 表示 As Boolean)
+        Dim i As Integer
+        Dim last_i As Integer
+        Dim g1 As Graphics
+        Dim zero_x As Integer
+        Dim x0101 As Integer, x0102 As Integer
+        Dim y0101 As Integer, y0102 As Integer
+        Dim gmagx As Double
+        Dim mato As Bitmap
+
+        zero_x = PictureBox1.Width / 2
+
+        If 拡大_flag = 1 Then
+            gmagx = GMAGx2
+            mato = CopyBitmap(Mato10_6)
+        Else
+            gmagx = GMAGx1(Math.Floor(tokuten))
+            If 本射標的_flag = True Then
+                mato = CopyBitmap(Mato10_1)
+            Else
+                mato = CopyBitmap(Mato10_1_S)
+            End If
+        End If
+
+        If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
+            i = 0
+            last_i = 74
+        ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
+            i = 7
+            last_i = 45
+        Else '800msec
+            i = 11
+            last_i = 30
+        End If
+
+        g1 = Graphics.FromImage(mato)
+
+        x0101 = zero_x + (Xpos_T(Pos_Cnt) / 100) * gmagx
+        y0101 = zero_x - (Ypos_T(Pos_Cnt) / 100) * gmagx
+        g1.DrawLine(Pens.Red, x0101 - 10, y0101, x0101 + 10, y0101)
+        g1.DrawLine(Pens.Red, x0101, y0101 - 10, x0101, y0101 + 10)
+
+        Do While 表示
+            x0101 = Xpos_T(軌跡位置(i))
+            y0101 = Ypos_T(軌跡位置(i))
+            i = i + 1
+            x0102 = Xpos_T(軌跡位置(i))
+            y0102 = Ypos_T(軌跡位置(i))
+
+            ' A segment that touches a status sample (9999) is not drawn.
+            If x0101 < 9999 And x0102 < 9999 Then
+                x0101 = zero_x + (x0101 / 100) * gmagx
+                y0101 = zero_x - (y0101 / 100) * gmagx
+                x0102 = zero_x + (x0102 / 100) * gmagx
+                y0102 = zero_x - (y0102 / 100) * gmagx
+                If i < 15 Then
+                    g1.DrawLine(Pens.Red, x0101, y0101, x0102, y0102)
+                ElseIf i >= 15 And i <= 30 Then
+                    g1.DrawLine(Pens.Blue, x0101, y0101, x0102, y0102)
+                Else
+                    g1.DrawLine(Pens.Black, x0101, y0101, x0102, y0102)
+                End If
+            End If
+
+            If i >= last_i Then Exit Do
+        Loop
+        g1.Dispose()
+
+        PictureBox1.Image = mato
+    End Sub
+
+    ''' <summary>
+    ''' Draws the X (red) and Y (blue) graph of the newest samples on PictureBox3, as 軌跡再表示 draws
+    ''' a stored shot, with the sample k back in place of Kiseki index k.
+    ''' </summary>
+    Private Sub グラフ表示()
+        Dim i As Integer
+        Dim last_i As Integer
+        Dim end_i As Integer
+        Dim gpos As Integer
+        Dim g2 As Graphics
+        Dim zero_x As Integer
+        Dim y0101 As Integer, y0102 As Integer
+        Dim x0201 As Integer, x0202 As Integer
+        Dim Mato10 As Bitmap
+        Dim gmagx As Double
+        Dim gmagy As Double
+
+        zero_x = PictureBox1.Width / 2
+        gmagy = PictureBox3.Width / 11
+
+        If 拡大_flag = 1 Then
+            gmagx = GMAGx2
+        Else
+            gmagx = GMAG
+        End If
+
+        If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
+            Mato10 = CopyBitmap(Graph3)
+            i = 0
+            last_i = 74
+            end_i = 6
+        ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
+            Mato10 = CopyBitmap(Graph2)
+            i = 7
+            last_i = 45
+            end_i = 12
+        Else '800msec
+            Mato10 = CopyBitmap(Graph1)
+            i = 11
+            last_i = 30
+            end_i = 24
+        End If
+        gpos = gmagy * 10
+
+        g2 = Graphics.FromImage(Mato10)
+
+        Do While True
+            x0201 = Xpos_T(軌跡位置(i))
+            y0101 = Ypos_T(軌跡位置(i))
+            i = i + 1
+            x0202 = Xpos_T(軌跡位置(i))
+            y0102 = Ypos_T(軌跡位置(i))
+
+            If x0201 < 9999 And x0202 < 9999 Then
+                x0201 = zero_x - (x0201 / 100) * gmagx
+                x0202 = zero_x - (x0202 / 100) * gmagx
+                y0101 = zero_x - (y0101 / 100) * gmagx
+                y0102 = zero_x - (y0102 / 100) * gmagx
+                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos + 00, x0201, gpos - end_i, x0202)
+                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos + 00, y0101, gpos - end_i, y0102)
+            End If
+            gpos = gpos - end_i
+
+            If i >= last_i Then Exit Do
+        Loop
+        g2.Dispose()
+
+        PictureBox3.Image = Mato10
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the newest 76 samples as the trace of shot No: index k is the sample k back, so index
+    ''' 15 is the trigger when this runs on the 15th B line after it.
+    ''' </summary>
+    Private Sub 軌跡保存(ByVal No As Integer)
+        Dim k As Integer
+
+        For k = 0 To 75
+            data1(No).Kiseki_X(k) = Xpos_T(軌跡位置(k))
+            data1(No).Kiseki_Y(k) = Ypos_T(軌跡位置(k))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The slot of the sample k back from the newest (Pos_Cnt) in the ring buffer Xpos_T/Ypos_T.
+    ''' </summary>
+    Private Function 軌跡位置(ByVal k As Integer) As Integer
+        Return (Pos_Cnt - k + Xpos_T.Length) Mod Xpos_T.Length
+    End Function
+
+    ''' <summary>
     ''' Reverse replay: walks from the newest sample back to last_i, moving the graph cursor
     ''' rightward, and reassigns the picture boxes each step so the trace appears progressively.
     ''' </summary>
@@ -752,6 +918,14 @@ Partial Public Class Pistol_Target
             End If
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The rifle target sends the same lines as the pistol target; it differs only in its baud rate
+    ''' and its face (make_r_mato).
+    ''' </summary>
+    Private Sub Rifle_RcvData(ByVal data As String)
+        Call Pistol_RcvData(data)
     End Sub
 
 End Class

@@ -3,6 +3,118 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Pistol_Target
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Shows a clean face for the current mode in PictureBox1 and PictureBox2 and the clean graph
+    ''' in PictureBox3.
+    ''' </summary>
+    Private Sub 標的クリア()
+        If 拡大_flag = 1 Then
+            PictureBox1.Image = CopyBitmap(Mato10_6)
+        ElseIf 本射標的_flag = True Then
+            PictureBox1.Image = CopyBitmap(Mato10_1)
+        Else
+            PictureBox1.Image = CopyBitmap(Mato10_1_S)
+        End If
+        PictureBox2.Image = PictureBox1.Image
+        PictureBox3.Image = Graph3
+    End Sub
+
+    ''' <summary>
+    ''' The match-shot twin of 着弾点表示3: the last ten shots up to No, earlier ones black and shot No
+    ''' red on top, with positions and scores both from data1. An exception leaves the old images.
+    ''' </summary>
+    Private Sub 着弾点表示2(ByRef No As Integer)
+
+        Dim X0, C1S, C2S, S1, S2 As Integer
+        Dim C1, G As Single
+        Dim W As Integer
+
+        W = Me.PictureBox1.Width
+        X0 = CInt(W / 2)
+        Try
+            Dim mapBuffer1 As Bitmap
+
+            If 拡大_flag = 1 Then
+                C1 = CSng((W / 180) * 2)
+                mapBuffer1 = CopyBitmap(Mato10_6)
+            Else
+                C1 = CSng(W / 180)
+                If 本射標的_flag = True Then
+                    mapBuffer1 = CopyBitmap(Mato10_1)
+                Else
+                    mapBuffer1 = CopyBitmap(Mato10_1_S)
+                End If
+            End If
+
+            Dim TempGraphics As Graphics = Graphics.FromImage(mapBuffer1)
+
+            If No > 10 Then
+                C2S = No - 9
+            Else
+                C2S = 1
+            End If
+
+            ' Shot No comes last, so its red dot sits on top of the black ones.
+            For C1S = C2S To No
+                If 拡大_flag = 1 Then
+                    G = CSng(GMAGx2)
+                Else
+                    G = CSng(GMAGx1(CInt(Math.Floor(data1(C1S).Tokuten))))
+                End If
+
+                S2 = CInt(X0 + (data1(C1S).Xpos / 100) * G)
+                S1 = CInt(X0 - (data1(C1S).Ypos / 100) * G)
+
+                If C1S = No Then
+                    TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+                Else
+                    TempGraphics.FillEllipse(Brushes.Black, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+                End If
+            Next
+
+            TempGraphics.Dispose()
+
+            PictureBox1.Image = mapBuffer1
+            PictureBox2.Image = mapBuffer1
+
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Adds the hit to the picture that 軌跡表示 has just drawn: a red dot at the newest sample, scaled
+    ''' by the score as the faces are.
+    ''' </summary>
+    Private Sub 着弾点表示(ByVal tokuten As Decimal)
+
+        Dim X0, S1, S2 As Integer
+        Dim C1, G As Single
+        Dim W As Integer
+
+        W = Me.PictureBox1.Width
+        X0 = CInt(W / 2)
+
+        If 拡大_flag = 1 Then
+            C1 = CSng((W / 180) * 2)
+            G = CSng(GMAGx2)
+        Else
+            C1 = CSng(W / 180)
+            G = CSng(GMAGx1(CInt(Math.Floor(tokuten))))
+        End If
+
+        S2 = CInt(X0 + (Xpos_T(Pos_Cnt) / 100) * G)
+        S1 = CInt(X0 - (Ypos_T(Pos_Cnt) / 100) * G)
+
+        Dim mapBuffer1 As Bitmap = CopyBitmap(PictureBox1.Image)
+        Dim TempGraphics As Graphics = Graphics.FromImage(mapBuffer1)
+        TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+        TempGraphics.Dispose()
+
+        PictureBox1.Image = mapBuffer1
+        PictureBox2.Image = mapBuffer1
+    End Sub
+
     Private Sub 着弾点表示3(ByRef No As Integer)
 
         Dim X0, C1S, C2S, S1, S2 As Integer

@@ -284,6 +284,57 @@ Partial Public Class Pistol_Target
         End If
     End Sub
 
+    ''' <summary>
+    ''' Called for a match shot once data1(弾数) holds it: sets its clock direction, shows the last ten
+    ''' shots newest first with their arrows, the totals, and the shot on the グラフ tab.
+    ''' </summary>
+    Private Sub 得点表表示(ByVal xpos As Double, ByVal ypos As Double)
+        Dim 角度 As Double
+        Dim 行, 行弾数 As Integer
+        Dim 方向(10) As Integer
+        Dim 弾数_Button() As Button = {弾数1_Button, 弾数2_Button, 弾数3_Button, 弾数4_Button, 弾数5_Button, 弾数6_Button, 弾数7_Button, 弾数8_Button, 弾数9_Button, 弾数10_Button}
+        Dim 点数_TextBox() As TextBox = {点数1_TextBox, 点数2_TextBox, 点数3_TextBox, 点数4_TextBox, 点数5_TextBox, 点数6_TextBox, 点数7_TextBox, 点数8_TextBox, 点数9_TextBox, 点数10_TextBox}
+
+        ' Clock direction seen from the centre: 12 straight up, 3 to the right, as the arrows of
+        ' 矢印作成 point. Each hour covers 15 degrees either side.
+        角度 = Math.Atan2(xpos, ypos) * 180 / Math.PI
+        If 角度 < 0 Then
+            角度 = 角度 + 360
+        End If
+        data1(弾数).Hokou = Int((角度 + 15) / 30) Mod 12
+        If data1(弾数).Hokou = 0 Then
+            data1(弾数).Hokou = 12
+        End If
+
+        ' Row k holds shot 弾数 - k + 1; rows below shot 1 are empty.
+        For 行 = 1 To 10
+            行弾数 = 弾数 - 行 + 1
+            If 行弾数 >= 1 Then
+                弾数_Button(行 - 1).Text = 行弾数.ToString
+                方向(行) = data1(行弾数).Hokou
+            Else
+                弾数_Button(行 - 1).Text = ""
+                点数_TextBox(行 - 1).Text = ""
+            End If
+        Next
+        方向１表示(方向(1))
+        方向２表示(方向(2))
+        方向３表示(方向(3))
+        方向４表示(方向(4))
+        方向５表示(方向(5))
+        方向６表示(方向(6))
+        方向７表示(方向(7))
+        方向８表示(方向(8))
+        方向９表示(方向(9))
+        方向１０表示(方向(10))
+
+        ' With 弾数1_Button above 弾数2_Button this fills the scores newest first, then the totals.
+        ファイナルCheckBox_CheckedChanged(ファイナルCheckBox, EventArgs.Empty)
+
+        弾数2_TextBox.Text = 弾数.ToString
+        得点2_TextBox.Text = 点数1_TextBox.Text
+    End Sub
+
     Private Sub 開くToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 開くToolStripMenuItem.Click
 
         Dim Mikadume1, Mikadume2, Mikadume3, Mikadume4 As Decimal
