@@ -692,6 +692,7 @@ Partial Public Class Pistol_Target
     ''' Integer.Parse from throwing.
     ''' </summary>
     Private Sub 弾数10_Button_Click(sender As System.Object, e As System.EventArgs) Handles 弾数10_Button.Click
+        Dim no As Integer
         If (弾数10_Button.Text = "") Then
             Exit Sub
         End If
@@ -699,13 +700,14 @@ Partial Public Class Pistol_Target
         弾数2_TextBox.Text = 弾数10_Button.Text
         得点2_TextBox.Text = 点数10_TextBox.Text
 
-        弾数 = Integer.Parse(弾数10_Button.Text)
-        軌跡再表示(弾数, 0)
-        着弾点表示4(弾数)
+        no = Integer.Parse(弾数10_Button.Text)
+        軌跡再表示(no, 0)
+        着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数9_Button_Click(sender As System.Object, e As System.EventArgs) Handles 弾数9_Button.Click
+        Dim no As Integer
         If (弾数9_Button.Text = "") Then
             Exit Sub
         End If
@@ -713,13 +715,14 @@ Partial Public Class Pistol_Target
         弾数2_TextBox.Text = 弾数9_Button.Text
         得点2_TextBox.Text = 点数9_TextBox.Text
 
-        弾数 = Integer.Parse(弾数9_Button.Text)
-        軌跡再表示(弾数, 0)
-        着弾点表示4(弾数)
+        no = Integer.Parse(弾数9_Button.Text)
+        軌跡再表示(no, 0)
+        着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数8_Button_Click(sender As System.Object, e As System.EventArgs) Handles 弾数8_Button.Click
+        Dim no As Integer
         If (弾数8_Button.Text = "") Then
             Exit Sub
         End If
@@ -727,13 +730,14 @@ Partial Public Class Pistol_Target
         弾数2_TextBox.Text = 弾数8_Button.Text
         得点2_TextBox.Text = 点数8_TextBox.Text
 
-        弾数 = Integer.Parse(弾数8_Button.Text)
-        軌跡再表示(弾数, 0)
-        着弾点表示4(弾数)
+        no = Integer.Parse(弾数8_Button.Text)
+        軌跡再表示(no, 0)
+        着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数7_Button_Click(sender As System.Object, e As System.EventArgs) Handles 弾数7_Button.Click
+        Dim no As Integer
         If (弾数7_Button.Text = "") Then
             Exit Sub
         End If
@@ -741,9 +745,9 @@ Partial Public Class Pistol_Target
         弾数2_TextBox.Text = 弾数7_Button.Text
         得点2_TextBox.Text = 点数7_TextBox.Text
 
-        弾数 = Integer.Parse(弾数7_Button.Text)
-        軌跡再表示(弾数, 0)
-        着弾点表示4(弾数)
+        no = Integer.Parse(弾数7_Button.Text)
+        軌跡再表示(no, 0)
+        着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 End Class

@@ -11,54 +11,58 @@ Partial Public Class Pistol_Target
     ''' Integer.Parse throw.
     ''' </summary>
     Private Sub 弾数6_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数6_Button.Click
+        Dim no As Integer
         If 弾数6_Button.Text() = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
         弾数2_TextBox.Text = 弾数6_Button.Text()
         得点2_TextBox.Text = 点数6_TextBox.Text
-        弾数 = Integer.Parse(弾数6_Button.Text)
-        Call 軌跡再表示(弾数, 0)
-        Call 着弾点表示4(弾数)
+        no = Integer.Parse(弾数6_Button.Text)
+        Call 軌跡再表示(no, 0)
+        Call 着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数5_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数5_Button.Click
+        Dim no As Integer
         If 弾数5_Button.Text() = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
         弾数2_TextBox.Text = 弾数5_Button.Text()
         得点2_TextBox.Text = 点数5_TextBox.Text()
-        弾数 = Integer.Parse(弾数5_Button.Text)
-        Call 軌跡再表示(弾数, 0)
-        Call 着弾点表示4(弾数)
+        no = Integer.Parse(弾数5_Button.Text)
+        Call 軌跡再表示(no, 0)
+        Call 着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数4_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数4_Button.Click
+        Dim no As Integer
         If 弾数4_Button.Text() = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
         弾数2_TextBox.Text = 弾数4_Button.Text()
         得点2_TextBox.Text = 点数4_TextBox.Text
-        弾数 = Integer.Parse(弾数4_Button.Text)
-        Call 軌跡再表示(弾数, 0)
-        Call 着弾点表示4(弾数)
+        no = Integer.Parse(弾数4_Button.Text)
+        Call 軌跡再表示(no, 0)
+        Call 着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
     Private Sub 弾数3_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数3_Button.Click
+        Dim no As Integer
         If 弾数3_Button.Text() = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
         弾数2_TextBox.Text = 弾数3_Button.Text()
         得点2_TextBox.Text = 点数3_TextBox.Text
-        弾数 = Integer.Parse(弾数3_Button.Text)
-        Call 軌跡再表示(弾数, 0)
-        Call 着弾点表示4(弾数)
+        no = Integer.Parse(弾数3_Button.Text)
+        Call 軌跡再表示(no, 0)
+        Call 着弾点表示4(no)
         弾数_Button_flag = 1
     End Sub
 
@@ -866,7 +870,7 @@ Partial Public Class Pistol_Target
                         ' Once 10 sighting shots are held, entries 2–10 move down one and the
                         ' count stays at 10, so the next shot writes index 10. Entry 0 is not
                         ' moved.
-                        If 試射弾数 >= 10 Then
+                        If 試射弾数 >= 11 Then
                             For i = 2 To 10
                                 data2(i - 1).Xpos = data2(i).Xpos
                                 data2(i - 1).Ypos = data2(i).Ypos

@@ -458,7 +458,13 @@ Partial Public Class Pistol_Target
     End Sub
 
     Private Sub ライフル_CheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles ライフル_CheckBox.CheckedChanged
-
+        ' The faces are drawn again for the chosen target, as Pistol_Target_Load draws them.
+        If ライフル_CheckBox.Checked = False Then
+            make_mato()
+        Else
+            make_r_mato()
+        End If
+        標的クリア()
     End Sub
 
 #End Region
