@@ -28,6 +28,10 @@ Friend Class Station
         Return GetType(Pistol_Target).GetField(name, Members).GetValue(Form)
     End Function
 
+    Public Sub SetField(ByVal name As String, ByVal value As Object)
+        GetType(Pistol_Target).GetField(name, Members).SetValue(Form, value)
+    End Sub
+
     ' The match shots, data1: what a test writes there is what the form holds.
     Public Function Shots() As Pistol_Target.data()
         Return Field("data1")
