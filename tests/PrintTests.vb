@@ -30,41 +30,35 @@ Public Class PrintTests
 
     <Fact>
     Public Sub LinePrinterGetsTheHeaderEachShotAndTheClosingSheet()
+        Dim printed() As String = LinePrinted("NP-T200", False)
+        Assert.Equal("""BP40JM""0A", printed(1))
+        Assert.Contains("""START""0A", printed)
+        Assert.Contains("""   1          9""", printed)
+        Assert.Contains("""  1          9    0""0A", printed)
+        Assert.Contains("""            9    0""0A", printed)
+        Assert.Equal("1B4A801B6D", printed.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TargetPictureOfAShotGoesToTheLinePrinter()
+        Dim printed() As String = LinePrinted("NII Printer_DS", True)
+        Assert.StartsWith("IMAGE ", printed(0))
+        Assert.Equal("1B4A40", printed(1))
+    End Sub
+
+    ' A session with プリンターON (the connect button stays off here) and one match shot; returns
+    ' what the line printer of that name was sent.
+    Private Shared Function LinePrinted(ByVal printer As String, ByVal withPicture As Boolean) As String()
         Dim spool As String = Path.Combine(Path.GetTempPath(), "nii-spool")
         Directory.CreateDirectory(spool)
-        File.Delete(Path.Combine(spool, "NP-T200.txt"))
+        File.Delete(Path.Combine(spool, printer & ".txt"))
         Environment.SetEnvironmentVariable("NII_SPOOL", spool)
         Using station As New Station()
             Dim form = station.Form
             Assert.False(form.Printer_Setuzoku_Button.Enabled)
             form.PrinterName_TextBox.Text = "NP-T200"
             form.Printer_CheckBox.Checked = True
-            station.Start()
-            station.Click(form.本射_Button)
-            station.Send("9.6,100,100,0,0,T")
-            station.Click(form.終了_Button)
-
-            Dim printed() As String = File.ReadAllLines(Path.Combine(spool, "NP-T200.txt"))
-            Assert.Equal("""BP40JM""0A", printed(1))
-            Assert.Contains("""START""0A", printed)
-            Assert.Contains("""   1          9""", printed)
-            Assert.Contains("""  1          9    0""0A", printed)
-            Assert.Contains("""            9    0""0A", printed)
-            Assert.Equal("1B4A801B6D", printed.Last())
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub TargetPictureOfAShotGoesToTheLinePrinter()
-        Dim spool As String = Path.Combine(Path.GetTempPath(), "nii-spool")
-        Directory.CreateDirectory(spool)
-        File.Delete(Path.Combine(spool, "NII Printer_DS.txt"))
-        Environment.SetEnvironmentVariable("NII_SPOOL", spool)
-        Using station As New Station()
-            Dim form = station.Form
-            form.PrinterName_TextBox.Text = "NP-T200"
-            form.Printer_CheckBox.Checked = True
-            form.標的印刷_CheckBox.Checked = True
+            form.標的印刷_CheckBox.Checked = withPicture
             station.Start()
             station.Click(form.本射_Button)
             station.Send("9.6,100,100,0,0,T")
@@ -72,11 +66,9 @@ Public Class PrintTests
                 Threading.Thread.Sleep(10)
                 Application.DoEvents()
             Next
-
-            Dim printed() As String = File.ReadAllLines(Path.Combine(spool, "NII Printer_DS.txt"))
-            Assert.StartsWith("IMAGE ", printed(0))
-            Assert.Equal("1B4A40", printed(1))
+            station.Click(form.終了_Button)
         End Using
-    End Sub
+        Return File.ReadAllLines(Path.Combine(spool, printer & ".txt"))
+    End Function
 
 End Class
