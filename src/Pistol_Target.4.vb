@@ -778,6 +778,8 @@ Partial Public Class Pistol_Target
             End Try
 
             Try
+                ' A line shorter than its six fields up to the state is bad data.
+                If Rcvcmd.Length < 6 Then Throw New IndexOutOfRangeException()
                 ' An X of "9999" marks a status line: readouts are cleared and the target version
                 ' is taken from field 6, with a default when it is absent.
                 If Not (Rcvcmd(1) = "9999") Then
@@ -849,8 +851,10 @@ Partial Public Class Pistol_Target
                     Trigger_flag = True
 
                     ' 弾数 advances after the record is stored, so it points at the next free slot.
-                    ' From 71 on, each new shot overwrites slot 71.
+                    ' From 71 on, each new shot overwrites slot 71, and 弾数 - 1 stays the shot just
+                    ' stored.
                     If 本射_flag Then
+                        If 弾数 >= 72 Then 弾数 = 71
                         data1(弾数).Xpos = xpos
                         data1(弾数).Ypos = ypos
                         data1(弾数).Tokuten = tokuten
@@ -858,7 +862,6 @@ Partial Public Class Pistol_Target
 
                         Call 得点表表示(xpos, ypos)
                         弾数 = 弾数 + 1
-                        If 弾数 >= 72 Then 弾数 = 71
                         Trigger_timer = 1   '黄色中心番号再表示
                         Print_flag = 1      'プリンターON
                         If 自動再生_CheckBox.Checked = True Then 自動再生_timer = 1

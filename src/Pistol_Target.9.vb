@@ -302,6 +302,7 @@ Partial Public Class Pistol_Target
         neko = 1
         Dim xx1 As Double = 0
         Dim xx3 As Double
+        Dim 総合計 As Double = 0
         Dim syoukei As Integer = 0
         Dim syoukei1 As Integer
         印刷_TextBox.AppendText("       得点   X圏                 得点   X圏" + vbCrLf)
@@ -316,8 +317,8 @@ Partial Public Class Pistol_Target
                     印刷_TextBox.AppendText("    ")
                 End If
 
-                印刷_TextBox.AppendText("                           " + (i + 10).ToString() + "    " + data1(i + 10).Tokuten.ToString() + "    ")
-                If data1(i + 10).Tokuten >= 10.4 Then
+                印刷_TextBox.AppendText("                           " + (i + 20).ToString() + "    " + data1(i + 20).Tokuten.ToString() + "    ")
+                If data1(i + 20).Tokuten >= 10.4 Then
                     印刷_TextBox.AppendText("1" + vbCrLf)
                     syoukei1 = syoukei1 + 1
                 Else
@@ -326,6 +327,7 @@ Partial Public Class Pistol_Target
 
                 xx1 = xx1 + data1(i).Tokuten
                 xx3 = xx3 + data1(i + 20).Tokuten
+                総合計 = 総合計 + data1(i).Tokuten + data1(i + 20).Tokuten
                 neko = neko + 1
                 ' neko starts at 1 and is reset to 0, so the first totals follow 9 rows and later
                 ' ones follow 10.
@@ -335,6 +337,10 @@ Partial Public Class Pistol_Target
                     印刷_TextBox.AppendText(vbCrLf)
                     印刷_TextBox.AppendText("       得点   X圏                 得点   X圏" + vbCrLf)
                     neko = 0
+                    xx1 = 0
+                    xx3 = 0
+                    syoukei = 0
+                    syoukei1 = 0
                 End If
 
             Next
@@ -342,7 +348,7 @@ Partial Public Class Pistol_Target
             yoko = 59
         End If
         印刷_TextBox.AppendText("総合計")
-        印刷_TextBox.AppendText("総合計")
+        印刷_TextBox.AppendText(" " + 総合計.ToString())
 
     End Sub
 

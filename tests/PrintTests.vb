@@ -25,6 +25,16 @@ Public Class PrintTests
             Assert.Equal("種目: BP60JM   所属:射撃部   氏名: 山田", sheet(0))
             Assert.Equal("  12     9     9.6                  52     9     9.6          4", sheet(16))
             Assert.Equal("総合計 546   581.4    X圏合計6", sheet.Last())
+
+            For no As Integer = 1 To 40
+                station.SetShot(no, If(no Mod 10 = 1, 10.5D, 9.5D), 0, 0)
+            Next
+            form.競技名_ComboBox.SelectedIndex = 0
+            station.Run("印刷ファイル作成2")
+            sheet = form.印刷_TextBox.Lines
+            Assert.EndsWith("   21    10.5    1", sheet(3))
+            Assert.Equal("合計 96    1                     合計 96    1", sheet(25))
+            Assert.Equal("総合計 365", sheet.Last())
         End Using
     End Sub
 

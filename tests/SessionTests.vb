@@ -75,6 +75,12 @@ Public Class SessionTests
             Assert.Equal("9", form.点数2_TextBox.Text)
             Assert.Equal("2", form.弾数2_TextBox.Text)
             Assert.Equal("17", form.合計点数10_TextBox.Text)
+
+            ' From 71 on each shot takes slot 71, and its trace goes with it.
+            station.SetField("弾数", 71)
+            station.Fire("9.1", 300, 0)
+            Assert.Equal(300, station.Shots()(71).Kiseki_X(15))
+            Assert.Equal(9999, station.Shots()(70).Kiseki_X(15))
         End Using
     End Sub
 
@@ -142,6 +148,9 @@ Public Class SessionTests
             Dim samples As Integer = station.Field("Pos_Cnt")
             station.Send("garbage")
             Assert.Contains("DATAが違います！", form.Err_TextBox.Text)
+            Assert.Equal(samples, station.Field("Pos_Cnt"))
+            station.Send("9.6,100,100")
+            Assert.Contains("9.6,100,100", form.Err_TextBox.Text)
             Assert.Equal(samples, station.Field("Pos_Cnt"))
 
             station.Send("0,9999,0,0,0,R,2.05")
