@@ -341,6 +341,7 @@ Partial Public Class Pistol_Target
                                             System.Convert.ToSingle(Font_NumericUpDown.Value))
         '印刷する
         e.Graphics.DrawString(PrintingText1, PrintFont1, System.Drawing.Brushes.Black, 0, 0)
+        PrintFont1.Dispose()
     End Sub
 
     ''' <summary>

@@ -129,8 +129,8 @@ Partial Public Class Pistol_Target
         ' Any exception in this block, such as an index outside data1, data2 or GMAGx1, is
         ' swallowed and leaves the boxes showing their previous image.
         Try
-            Dim mapBuffer1 As New Bitmap(Me.PictureBox1.Width, Me.PictureBox1.Height)
-            Dim GraphBuffer As New Bitmap(Me.PictureBox3.Width, Me.PictureBox3.Height)
+            Dim mapBuffer1 As Bitmap
+            Dim GraphBuffer As Bitmap
 
             ' In enlarged mode the dot size doubles and every shot uses the fixed GMAGx2 scale.
             ' Otherwise the face depends on whether the match or the sighting target is selected.
@@ -247,8 +247,8 @@ Partial Public Class Pistol_Target
 
         X0 = CInt(W / 2)
         Try
-            Dim mapBuffer1 As New Bitmap(Me.PictureBox1.Width, Me.PictureBox1.Height)
-            Dim GraphBuffer As New Bitmap(Me.PictureBox3.Width, Me.PictureBox3.Height)
+            Dim mapBuffer1 As Bitmap
+            Dim GraphBuffer As Bitmap
 
             If 拡大_flag = 1 Then
                 C1 = CSng((W / 180) * 2)
@@ -745,6 +745,7 @@ Partial Public Class Pistol_Target
         Gr6.Dispose()
         Gr5.Dispose()
         Gr4.Dispose()
+        s.Dispose()
 
     End Sub
 

@@ -339,6 +339,7 @@ Partial Public Class Pistol_Target
         GedG = Graphics.FromImage(矢印１２)
         GedG.DrawLine(pa, 21, 22, 21, 2)
         GedG.Dispose()
+        pa.Dispose()
 
     End Sub
 

@@ -556,6 +556,7 @@ Partial Public Class Pistol_Target
             pd.Print()
 
         End If
+        printFont.Dispose()
     End Sub
 
     Private Sub pd_PrintPage(ByVal sender As Object, _

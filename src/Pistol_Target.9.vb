@@ -386,7 +386,8 @@ Partial Public Class Pistol_Target
         ' digits at all. The result is padded on the left to 16 characters.
         g.DrawString(String.Format("{0:#,###} 円", 金額).PadLeft(16), f, b, 60, 17)
 
-        g.Dispose()
+        p.Dispose()
+        f.Dispose()
 
     End Sub
 
@@ -438,7 +439,7 @@ Partial Public Class Pistol_Target
     ''' <summary>
     ''' Unchecking the trace also clears auto-play. If auto-play was on, this raises its
     ''' CheckedChanged and the impact is redrawn there. Checking the trace again does not turn
-    ''' auto-play back on.
+    ''' auto-play back on, so its replay controls stay hidden as auto-play left them.
     ''' </summary>
     Private Sub 軌跡表示_CheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles 軌跡表示_CheckBox.CheckedChanged
 
@@ -451,14 +452,14 @@ Partial Public Class Pistol_Target
             表示時間_ComboBox2.Visible = False
             Label17.Visible = False
         Else
-            再表示_Button.Visible = True
+            再表示_Button.Visible = 自動再生_CheckBox.Checked
             自動再生_CheckBox.Visible = True
 
 
             自動再生_CheckBox.Enabled = True
             再表示_Button.Enabled = True
-            表示時間_ComboBox2.Visible = True
-            Label17.Visible = True
+            表示時間_ComboBox2.Visible = 自動再生_CheckBox.Checked
+            Label17.Visible = 自動再生_CheckBox.Checked
         End If
 
     End Sub

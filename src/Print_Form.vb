@@ -114,6 +114,7 @@ Public Class Print_Form
 
         End If
         myGraphics2.Dispose()
+        fff_2.Dispose()
         PictureBox1.Image = myBitmap
         print_flag = 1
         Timer1.Enabled = True
