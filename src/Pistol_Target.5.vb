@@ -66,9 +66,9 @@ Partial Public Class Pistol_Target
                 S1 = CInt(X0 - (data1(C1S).Ypos / 100) * G)
 
                 If C1S = No Then
-                    TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+                    TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
                 Else
-                    TempGraphics.FillEllipse(Brushes.Black, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+                    TempGraphics.FillEllipse(Brushes.Black, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
                 End If
             Next
 
@@ -108,7 +108,7 @@ Partial Public Class Pistol_Target
 
         Dim mapBuffer1 As Bitmap = CopyBitmap(PictureBox1.Image)
         Dim TempGraphics As Graphics = Graphics.FromImage(mapBuffer1)
-        TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+        TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
         TempGraphics.Dispose()
 
         PictureBox1.Image = mapBuffer1
@@ -195,7 +195,7 @@ Partial Public Class Pistol_Target
 
                 ' The dot is 6*C1 across and centred on (S2, S1). With W = 540, C1 = 3 and the dot
                 ' is 18 px, or 36 px in enlarged mode.
-                TempGraphics.FillEllipse(Brushes.Black, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+                TempGraphics.FillEllipse(Brushes.Black, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
 
 
                 C1S = C1S - 1
@@ -217,7 +217,7 @@ Partial Public Class Pistol_Target
 
             ' The current shot is drawn last and in red so it sits on top of the earlier black
             ' dots.
-            TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+            TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
 
             TempGraphics.Dispose()
             TempGraphics2.Dispose()
@@ -283,7 +283,7 @@ Partial Public Class Pistol_Target
             S2 = CInt(X0 - (S2 / 100) * G)
             S1 = CInt(X0 - (S1 / 100) * G)
 
-            TempGraphics.FillEllipse(Brushes.Red, CSng(S2 - 3 * C1), CSng(S1 - 3 * C1), CSng(6 * C1), CSng(6 * C1))
+            TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
 
             TempGraphics.Dispose()
             TempGraphics2.Dispose()
@@ -331,17 +331,17 @@ Partial Public Class Pistol_Target
         S1 = CInt(X0 - (6 + I) * C1)
         ' The gray disc has radius 30 units, the same as the ring at I = 24, so rings with I < 24
         ' are drawn white on gray and the rest black on white.
-        Gr1.FillEllipse(Brushes.Gray, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
-        Gr1.DrawEllipse(Pens.White, CSng(X0 - 6 * C1 / 2), CSng(X0 - 6 * C1 / 2), CSng(6 * C1), CSng(6 * C1))       '中心線の追加
+        Gr1.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
+        Gr1.DrawEllipse(Pens.White, X0 - 6 * C1 / 2, X0 - 6 * C1 / 2, 6 * C1, 6 * C1)       '中心線の追加
         I = 0
         ' Rings are 8 units apart in radius: 6, 14, 22, up to 78, ten rings in all.
         Do While I <= 72
             S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
-                Gr1.DrawEllipse(Pens.White, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr1.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
             Else
-                Gr1.DrawEllipse(Pens.Black, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr1.DrawEllipse(Pens.Black, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
 
             End If
 
@@ -359,17 +359,17 @@ Partial Public Class Pistol_Target
         ' ring, using fixed pixel offsets of +4 and -18 that do not scale with W.
         Do While J <= 72
             If J > 8 And J <= 18 + 6 Then
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 + (6 + J) * C1 - 18, X0 - 6)
             ElseIf J > 18 + 6 Then
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 + (6 + J) * C1 - 18, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -381,19 +381,19 @@ Partial Public Class Pistol_Target
         I = 60
         ' Enlarged face: ring sizes are diameters in C1 units, and the gray disc of radius 60 ends
         ' at the black ring of the same radius.
-        Gr2.FillEllipse(Brushes.Gray, CSng(X0 - I * C1), CSng(X0 - 60 * C1), CSng(60 * C1 * 2), CSng(60 * C1 * 2))
+        Gr2.FillEllipse(Brushes.Gray, X0 - I * C1, X0 - 60 * C1, 60 * C1 * 2, 60 * C1 * 2)
         I = 3.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(7 * C1), CSng(7 * C1))       '.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 7 * C1, 7 * C1)       '.5cmの追加
         I = 10.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(21 * C1), CSng(21 * C1))       '10.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 21 * C1, 21 * C1)       '10.5cmの追加
         I = 6 * 4.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(54 * C1), CSng(54 * C1))       '4.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 54 * C1, 54 * C1)       '4.5cmの追加
         I = 43.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(87 * C1), CSng(87 * C1))       '10の追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 87 * C1, 87 * C1)       '10の追加
         I = 6 * 10
-        Gr2.DrawEllipse(Pens.Black, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(120 * C1), CSng(120 * C1))       '9の追加
+        Gr2.DrawEllipse(Pens.Black, X0 - I * C1, X0 - I * C1, 120 * C1, 120 * C1)       '9の追加
         I = 152 / 2
-        Gr2.DrawEllipse(Pens.Black, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(152 * C1), CSng(152 * C1))       '8の追加
+        Gr2.DrawEllipse(Pens.Black, X0 - I * C1, X0 - I * C1, 152 * C1, 152 * C1)       '8の追加
 
         s2 = New Font("MS UI Gothic", 16)
         S1 = 10
@@ -402,16 +402,16 @@ Partial Public Class Pistol_Target
         ' skipped.
         Do While J <= 72
             If J > 1 And J <= (6 * 8) Then
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - 6, X0 - (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 8)
                 '左右書き込み    
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - (6 + J) * C1) - 4, CSng(X0 - 6))
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 + (6 + J) * C1) - 8, CSng(X0 - 6))
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - (6 + J) * C1 - 4, X0 - 6)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 + (6 + J) * C1 - 8, X0 - 6)
             ElseIf J > (6 * 8) Then
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - (6 + J) * C1) - 4, CSng(X0 - 6))
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 + (6 + J) * C1) - 8, CSng(X0 - 6))
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - (6 + J) * C1 - 4, X0 - 6)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 + (6 + J) * C1 - 8, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -423,16 +423,16 @@ Partial Public Class Pistol_Target
         Gr3.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 24
         S1 = CInt(X0 - (6 + I) * C1)
-        Gr3.FillEllipse(Brushes.Gray, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
-        Gr3.DrawEllipse(Pens.White, CSng(X0 - 6 * C1 / 2), CSng(X0 - 6 * C1 / 2), CSng(6 * C1), CSng(6 * C1))       '中心線の追加
+        Gr3.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
+        Gr3.DrawEllipse(Pens.White, X0 - 6 * C1 / 2, X0 - 6 * C1 / 2, 6 * C1, 6 * C1)       '中心線の追加
         I = 0
         Do While I <= 72
             S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
-                Gr3.DrawEllipse(Pens.White, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr3.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
             Else
-                Gr3.DrawEllipse(Pens.Black, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr3.DrawEllipse(Pens.Black, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
 
             End If
 
@@ -446,17 +446,17 @@ Partial Public Class Pistol_Target
         J = 0
         Do While J <= 72
             If J > 8 And J <= 24 Then
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 + (6 + J) * C1 - 18, X0 - 6)
             ElseIf J > 24 Then
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 + (6 + J) * C1 - 18, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -472,13 +472,13 @@ Partial Public Class Pistol_Target
         Gr4 = Graphics.FromImage(Mato10_9)
         Gr4.FillRectangle(Brushes.Gray, 0, 0, W, H)
         I = 4.5
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(9 * C1), CSng(9 * C1))       '.5cmの追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 9 * C1, 9 * C1)       '.5cmの追加
         I = 10 + 10.1
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(40.2 * C1), CSng(40.2 * C1))      '10cmの追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, CSng(40.2 * C1), CSng(40.2 * C1))      '10cmの追加
         I = 76 - 28
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(96 * C1), CSng(96 * C1))       '10の追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 96 * C1, 96 * C1)       '10の追加
         I = 76
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(152 * C1), CSng(152 * C1))       '9の追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 152 * C1, 152 * C1)       '9の追加
 
         Gr1.Dispose()
         Gr2.Dispose()
@@ -516,15 +516,15 @@ Partial Public Class Pistol_Target
         Gr1.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 48
         S1 = CInt(X0 - (6 + I) * C1)
-        Gr1.FillEllipse(Brushes.Gray, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+        Gr1.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
         I = 0
         Do While I <= 72
             S1 = CInt(X0 - (6 + I) * C1)
             If I < 6 * 8 Then
 
-                Gr1.DrawEllipse(Pens.White, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr1.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
             Else
-                Gr1.DrawEllipse(Pens.Black, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr1.DrawEllipse(Pens.Black, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
 
             End If
 
@@ -539,17 +539,17 @@ Partial Public Class Pistol_Target
         J = 0
         Do While J <= 72
             If J > 8 And J <= 48 Then
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr1.DrawString(S1.ToString, s, Brushes.White, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr1.DrawString(S1.ToString, s, Brushes.White, X0 + (6 + J) * C1 - 18, X0 - 6)
             ElseIf J > 48 Then
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr1.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr1.DrawString(S1.ToString, s, Brushes.Black, X0 + (6 + J) * C1 - 18, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -559,35 +559,35 @@ Partial Public Class Pistol_Target
         Gr2 = Graphics.FromImage(Mato10_6)
         Gr2.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 60
-        Gr2.FillEllipse(Brushes.Gray, CSng(X0 - I * C1), CSng(X0 - 60 * C1), CSng(60 * C1 * 2), CSng(60 * C1 * 2))
+        Gr2.FillEllipse(Brushes.Gray, X0 - I * C1, X0 - 60 * C1, 60 * C1 * 2, 60 * C1 * 2)
         I = 3.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(7 * C1), CSng(7 * C1))       '.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 7 * C1, 7 * C1)       '.5cmの追加
         I = 10.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(21 * C1), CSng(21 * C1))       '10.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 21 * C1, 21 * C1)       '10.5cmの追加
         I = 6 * 4.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(54 * C1), CSng(54 * C1))       '4.5cmの追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 54 * C1, 54 * C1)       '4.5cmの追加
         I = 43.5
-        Gr2.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(87 * C1), CSng(87 * C1))       '10の追加
+        Gr2.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 87 * C1, 87 * C1)       '10の追加
         I = 6 * 10
-        Gr2.DrawEllipse(Pens.Black, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(120 * C1), CSng(120 * C1))       '9の追加
+        Gr2.DrawEllipse(Pens.Black, X0 - I * C1, X0 - I * C1, 120 * C1, 120 * C1)       '9の追加
         I = 152 / 2
-        Gr2.DrawEllipse(Pens.Black, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(152 * C1), CSng(152 * C1))       '8の追加
+        Gr2.DrawEllipse(Pens.Black, X0 - I * C1, X0 - I * C1, 152 * C1, 152 * C1)       '8の追加
 
         s2 = New Font("MS UI Gothic", 16)
         S1 = 10
         J = 0
         Do While J <= 72
             If J > 1 And J <= (6 * 8) Then
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - 6, X0 - (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 8)
                 '左右書き込み    
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 - (6 + J) * C1) - 4, CSng(X0 - 6))
-                Gr2.DrawString(S1.ToString, s2, Brushes.White, CSng(X0 + (6 + J) * C1) - 8, CSng(X0 - 6))
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 - (6 + J) * C1 - 4, X0 - 6)
+                Gr2.DrawString(S1.ToString, s2, Brushes.White, X0 + (6 + J) * C1 - 8, X0 - 6)
             ElseIf J > (6 * 8) Then
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 8)
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 - (6 + J) * C1) - 4, CSng(X0 - 6))
-                Gr2.DrawString(S1.ToString, s2, Brushes.Black, CSng(X0 + (6 + J) * C1) - 8, CSng(X0 - 6))
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 8)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 - (6 + J) * C1 - 4, X0 - 6)
+                Gr2.DrawString(S1.ToString, s2, Brushes.Black, X0 + (6 + J) * C1 - 8, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -600,16 +600,16 @@ Partial Public Class Pistol_Target
         Gr3.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 24
         S1 = CInt(X0 - (6 + I) * C1)
-        Gr3.FillEllipse(Brushes.Gray, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
-        Gr3.DrawEllipse(Pens.White, CSng(X0 - 6 * C1 / 2), CSng(X0 - 6 * C1 / 2), CSng(6 * C1), CSng(6 * C1))       '中心線の追加
+        Gr3.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
+        Gr3.DrawEllipse(Pens.White, X0 - 6 * C1 / 2, X0 - 6 * C1 / 2, 6 * C1, 6 * C1)       '中心線の追加
         I = 0
         Do While I <= 72
             S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
-                Gr3.DrawEllipse(Pens.White, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr3.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
             Else
-                Gr3.DrawEllipse(Pens.Black, CSng(X0 - (6 + I) * C1), CSng(X0 - (6 + I) * C1), CSng((6 + I) * C1 * 2), CSng((6 + I) * C1 * 2))
+                Gr3.DrawEllipse(Pens.Black, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
 
             End If
 
@@ -623,17 +623,17 @@ Partial Public Class Pistol_Target
         J = 0
         Do While J <= 72
             If J > 8 And J <= 24 Then
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr3.DrawString(S1.ToString, s, Brushes.White, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr3.DrawString(S1.ToString, s, Brushes.White, X0 + (6 + J) * C1 - 18, X0 - 6)
             ElseIf J > 24 Then
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 - (6 + J) * C1) + 4)
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - 6), CSng(X0 + (6 + J) * C1) - 18)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 - (6 + J) * C1 + 4)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - 6, X0 + (6 + J) * C1 - 18)
                 '左右書き込み    
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 - (6 + J) * C1) + 4, CSng(X0 - 6))
-                Gr3.DrawString(S1.ToString, s, Brushes.Black, CSng(X0 + (6 + J) * C1) - 18, CSng(X0 - 6))
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 - (6 + J) * C1 + 4, X0 - 6)
+                Gr3.DrawString(S1.ToString, s, Brushes.Black, X0 + (6 + J) * C1 - 18, X0 - 6)
             End If
 
             S1 = S1 - 1
@@ -646,11 +646,11 @@ Partial Public Class Pistol_Target
         Gr4 = Graphics.FromImage(Mato10_9)
         Gr4.FillRectangle(Brushes.Gray, 0, 0, W, H)
         I = 13.8
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(27.6 * C1), CSng(27.6 * C1))       '.5cmの追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, CSng(27.6 * C1), CSng(27.6 * C1))       '.5cmの追加
         I = 13.8 + 18
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(63.6 * C1), CSng(63.6 * C1))      '10cmの追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, CSng(63.6 * C1), CSng(63.6 * C1))      '10cmの追加
         I = 76
-        Gr4.DrawEllipse(Pens.White, CSng(X0 - I * C1), CSng(X0 - I * C1), CSng(152 * C1), CSng(152 * C1))       '10の追加
+        Gr4.DrawEllipse(Pens.White, X0 - I * C1, X0 - I * C1, 152 * C1, 152 * C1)       '10の追加
         Gr1.Dispose()
         Gr2.Dispose()
         Gr3.Dispose()
@@ -698,11 +698,11 @@ Partial Public Class Pistol_Target
 
         ' One grid step is 1.0 here, 0.5 in Graph2 and 0.25 in Graph1. The labels show magnitude
         ' only, so the same value appears on both sides of zero.
-        Gr4.DrawString("3.0", s, Brushes.Black, CSng(X0 * 2 - 12), 2)
-        Gr4.DrawString("2.0", s, Brushes.Black, CSng(X0 * 4 - 12), 2)
-        Gr4.DrawString("1.0", s, Brushes.Black, CSng(X0 * 6 - 12), 2)
-        Gr4.DrawString("0.0", s, Brushes.Black, CSng(X0 * 8 - 12), 2)
-        Gr4.DrawString("1.0", s, Brushes.Black, CSng(X0 * 10 - 12), 2)
+        Gr4.DrawString("3.0", s, Brushes.Black, X0 * 2 - 12, 2)
+        Gr4.DrawString("2.0", s, Brushes.Black, X0 * 4 - 12, 2)
+        Gr4.DrawString("1.0", s, Brushes.Black, X0 * 6 - 12, 2)
+        Gr4.DrawString("0.0", s, Brushes.Black, X0 * 8 - 12, 2)
+        Gr4.DrawString("1.0", s, Brushes.Black, X0 * 10 - 12, 2)
 
 
         Gr5 = Graphics.FromImage(Graph2)
@@ -717,11 +717,11 @@ Partial Public Class Pistol_Target
         Gr5.DrawLine(Pens.Black, X0 * 8 + 1, 20, X0 * 8 + 1, H)
 
 
-        Gr5.DrawString("1.5", s, Brushes.Black, CSng(X0 * 2 - 12), 2)
-        Gr5.DrawString("1.0", s, Brushes.Black, CSng(X0 * 4 - 12), 2)
-        Gr5.DrawString("0.5", s, Brushes.Black, CSng(X0 * 6 - 12), 2)
-        Gr5.DrawString("0.0", s, Brushes.Black, CSng(X0 * 8 - 12), 2)
-        Gr5.DrawString("0.5", s, Brushes.Black, CSng(X0 * 10 - 12), 2)
+        Gr5.DrawString("1.5", s, Brushes.Black, X0 * 2 - 12, 2)
+        Gr5.DrawString("1.0", s, Brushes.Black, X0 * 4 - 12, 2)
+        Gr5.DrawString("0.5", s, Brushes.Black, X0 * 6 - 12, 2)
+        Gr5.DrawString("0.0", s, Brushes.Black, X0 * 8 - 12, 2)
+        Gr5.DrawString("0.5", s, Brushes.Black, X0 * 10 - 12, 2)
 
 
         Gr6 = Graphics.FromImage(Graph1)
@@ -736,11 +736,11 @@ Partial Public Class Pistol_Target
         Gr6.DrawLine(Pens.Black, X0 * 8 + 1, 20, X0 * 8 + 1, H)
 
 
-        Gr6.DrawString("0.75", s, Brushes.Black, CSng(X0 * 2 - 12), 2)
-        Gr6.DrawString("0.5", s, Brushes.Black, CSng(X0 * 4 - 12), 2)
-        Gr6.DrawString("0.25", s, Brushes.Black, CSng(X0 * 6 - 12), 2)
-        Gr6.DrawString("0.0", s, Brushes.Black, CSng(X0 * 8 - 12), 2)
-        Gr6.DrawString("0.25", s, Brushes.Black, CSng(X0 * 10 - 12), 2)
+        Gr6.DrawString("0.75", s, Brushes.Black, X0 * 2 - 12, 2)
+        Gr6.DrawString("0.5", s, Brushes.Black, X0 * 4 - 12, 2)
+        Gr6.DrawString("0.25", s, Brushes.Black, X0 * 6 - 12, 2)
+        Gr6.DrawString("0.0", s, Brushes.Black, X0 * 8 - 12, 2)
+        Gr6.DrawString("0.25", s, Brushes.Black, X0 * 10 - 12, 2)
 
         Gr6.Dispose()
         Gr5.Dispose()
