@@ -22,7 +22,7 @@ Partial Public Class Pistol_Target
         '----------------------------------------------------------------------
         '' strm から読み込む
         '----------------------------------------------------------------------
-        waveBuffer = New Byte((strm.Length + 1) - 1) {}
+        waveBuffer = New Byte(strm.Length - 1) {}
         ' The buffer is sized to strm.Length, so the whole WAV image, header included, is handed
         ' to PlaySound as memory.
         strm.Read(waveBuffer, 0, waveBuffer.Length)
@@ -445,7 +445,7 @@ Partial Public Class Pistol_Target
                     ' 弾数 is the next shot number, so the last fired shot is 弾数 - 1. With one or
                     ' fewer, nothing is drawn.
                     If 弾数 > 1 Then
-                        着弾点表示2((弾数 - 1))
+                        着弾点表示2(弾数 - 1)
                     End If
 
 

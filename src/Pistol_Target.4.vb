@@ -12,11 +12,11 @@ Partial Public Class Pistol_Target
     ''' </summary>
     Private Sub 弾数6_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数6_Button.Click
         Dim no As Integer
-        If 弾数6_Button.Text() = "" Then
+        If 弾数6_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数6_Button.Text()
+        弾数2_TextBox.Text = 弾数6_Button.Text
         得点2_TextBox.Text = 点数6_TextBox.Text
         no = Integer.Parse(弾数6_Button.Text)
         Call 軌跡再表示(no, 0)
@@ -26,12 +26,12 @@ Partial Public Class Pistol_Target
 
     Private Sub 弾数5_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数5_Button.Click
         Dim no As Integer
-        If 弾数5_Button.Text() = "" Then
+        If 弾数5_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数5_Button.Text()
-        得点2_TextBox.Text = 点数5_TextBox.Text()
+        弾数2_TextBox.Text = 弾数5_Button.Text
+        得点2_TextBox.Text = 点数5_TextBox.Text
         no = Integer.Parse(弾数5_Button.Text)
         Call 軌跡再表示(no, 0)
         Call 着弾点表示4(no)
@@ -40,11 +40,11 @@ Partial Public Class Pistol_Target
 
     Private Sub 弾数4_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数4_Button.Click
         Dim no As Integer
-        If 弾数4_Button.Text() = "" Then
+        If 弾数4_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数4_Button.Text()
+        弾数2_TextBox.Text = 弾数4_Button.Text
         得点2_TextBox.Text = 点数4_TextBox.Text
         no = Integer.Parse(弾数4_Button.Text)
         Call 軌跡再表示(no, 0)
@@ -54,11 +54,11 @@ Partial Public Class Pistol_Target
 
     Private Sub 弾数3_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数3_Button.Click
         Dim no As Integer
-        If 弾数3_Button.Text() = "" Then
+        If 弾数3_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数3_Button.Text()
+        弾数2_TextBox.Text = 弾数3_Button.Text
         得点2_TextBox.Text = 点数3_TextBox.Text
         no = Integer.Parse(弾数3_Button.Text)
         Call 軌跡再表示(no, 0)
@@ -68,11 +68,11 @@ Partial Public Class Pistol_Target
 
     Private Sub 弾数2_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数2_Button.Click
         Dim no As Integer
-        If 弾数2_Button.Text() = "" Then
+        If 弾数2_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数2_Button.Text()
+        弾数2_TextBox.Text = 弾数2_Button.Text
         得点2_TextBox.Text = 点数2_TextBox.Text
         no = Integer.Parse(弾数2_Button.Text)
         Call 軌跡再表示(no, 0)
@@ -82,11 +82,11 @@ Partial Public Class Pistol_Target
 
     Private Sub 弾数1_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 弾数1_Button.Click
         Dim no As Integer
-        If 弾数1_Button.Text() = "" Then
+        If 弾数1_Button.Text = "" Then
             Exit Sub
         End If
         TabControl1.SelectedTab = TabPage2
-        弾数2_TextBox.Text = 弾数1_Button.Text()
+        弾数2_TextBox.Text = 弾数1_Button.Text
         得点2_TextBox.Text = 点数1_TextBox.Text
         no = Integer.Parse(弾数1_Button.Text)
         Call 軌跡再表示(no, 0)
@@ -213,8 +213,8 @@ Partial Public Class Pistol_Target
                 Else
                     g1.DrawLine(Pens.Black, x0101, y0101, x0102, y0102)
                 End If
-                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos + 00, x0201, gpos - end_i, x0202)
-                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos + 00, y0101, gpos - end_i, y0102)
+                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos, x0201, gpos - end_i, x0202)
+                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos, y0101, gpos - end_i, y0102)
             End If
             gpos = gpos - end_i
 
@@ -362,8 +362,8 @@ Partial Public Class Pistol_Target
                 x0202 = zero_x - (x0202 / 100) * gmagx
                 y0101 = zero_x - (y0101 / 100) * gmagx
                 y0102 = zero_x - (y0102 / 100) * gmagx
-                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos + 00, x0201, gpos - end_i, x0202)
-                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos + 00, y0101, gpos - end_i, y0102)
+                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos, x0201, gpos - end_i, x0202)
+                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos, y0101, gpos - end_i, y0102)
             End If
             gpos = gpos - end_i
 
@@ -500,8 +500,8 @@ Partial Public Class Pistol_Target
                     g1.DrawLine(Pens.Black, x0101, y0101, x0102, y0102)
                 End If
 
-                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos + 00, x0201, gpos + end_i, x0202)
-                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos + 00, y0101, gpos + end_i, y0102)
+                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos, x0201, gpos + end_i, x0202)
+                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos, y0101, gpos + end_i, y0102)
             End If
             gpos = gpos + end_i
 
@@ -621,8 +621,8 @@ Partial Public Class Pistol_Target
                     g1.DrawLine(Pens.Black, x0101, y0101, x0102, y0102)
                 End If
 
-                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos + 00, x0201, gpos + end_i, x0202)
-                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos + 00, y0101, gpos + end_i, y0102)
+                If 水平グラフ_flag = True Then g2.DrawLine(Pens.Red, gpos, x0201, gpos + end_i, x0202)
+                If 垂直グラフ_flag = True Then g2.DrawLine(Pens.Blue, gpos, y0101, gpos + end_i, y0102)
             End If
             gpos = gpos + end_i
 

@@ -69,14 +69,14 @@ Public Class Print_Form
 
             If j > 8 And j <= 24 Then
 
-                myGraphics2.DrawString(sup.ToString, fff_2, Brushes.White, ta_xpos - 6, ta_xpos - (6 + j) * taihi + 0)
+                myGraphics2.DrawString(sup.ToString, fff_2, Brushes.White, ta_xpos - 6, ta_xpos - (6 + j) * taihi)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.White, ta_xpos - 6, ta_xpos + (6 + j) * taihi - 16)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.White, ta_xpos - (6 + j) * taihi + 4, ta_xpos - 6)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.White, ta_xpos + (6 + j) * taihi - 14, ta_xpos - 6)
 
             ElseIf j > 24 Then
 
-                myGraphics2.DrawString(sup.ToString, fff_2, Brushes.Black, ta_xpos - 6, ta_xpos - (6 + j) * taihi + 0)
+                myGraphics2.DrawString(sup.ToString, fff_2, Brushes.Black, ta_xpos - 6, ta_xpos - (6 + j) * taihi)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.Black, ta_xpos - 6, ta_xpos + (6 + j) * taihi - 16)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.Black, ta_xpos - (6 + j) * taihi + 4, ta_xpos - 6)
                 myGraphics2.DrawString(sup.ToString, fff_2, Brushes.Black, ta_xpos + (6 + j) * taihi - 14, ta_xpos - 6)
