@@ -294,8 +294,7 @@ Partial Public Class Pistol_Target
         End If
 
         If Not Directory.Exists(Log_TextBox.Text) Then
-            Dim di As System.IO.DirectoryInfo
-            di = System.IO.Directory.CreateDirectory(Log_TextBox.Text)
+            Directory.CreateDirectory(Log_TextBox.Text)
         End If
 
         ' KeyPreview lets Form1_KeyUp see F1, F2, R and S even while a child control has focus.
@@ -352,7 +351,6 @@ Partial Public Class Pistol_Target
     End Sub
 
     Private Sub 保存_Button_Click(sender As System.Object, e As System.EventArgs) Handles 保存_Button.Click
-        Dim Day As Date = DateTime.Now
         Dim ofd As New SaveFileDialog()
         Dim enc As Encoding
 

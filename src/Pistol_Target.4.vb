@@ -115,16 +115,12 @@ Partial Public Class Pistol_Target
         Dim gmagx As Double
         Dim gmagy As Double
         Dim mato As Bitmap
-        Dim tokuten_no As Integer
 
 
         Dim dwidth As Integer = PictureBox1.Width
-        Dim dheight As Integer = PictureBox1.Height
 
         zero_x = dwidth / 2
         gmagy = PictureBox3.Width / 11
-        mato = New Bitmap(PictureBox1.Width, PictureBox1.Height)
-        Mato10 = New Bitmap(PictureBox3.Width, PictureBox3.Height)
 
         ' Working on copies keeps the template bitmaps unchanged between replays. In normal view
         ' the scale follows the score, so Tokuten must floor to a valid GMAGx1 index.
@@ -132,8 +128,7 @@ Partial Public Class Pistol_Target
             gmagx = GMAGx2
             mato = CopyBitmap(Mato10_6)
         Else
-            tokuten_no = Math.Floor(data1(No).Tokuten)
-            gmagx = GMAGx1(tokuten_no)
+            gmagx = GMAGx1(Math.Floor(data1(No).Tokuten))
             If 本射標的_flag = True Then
                 mato = CopyBitmap(Mato10_1)
             Else
@@ -416,19 +411,15 @@ Partial Public Class Pistol_Target
         Dim mato As Bitmap
 
         Dim dwidth As Integer = PictureBox1.Width
-        Dim dheight As Integer = PictureBox1.Height
 
         zero_x = dwidth / 2
         gmagy = PictureBox3.Width / 11
-        mato = New Bitmap(PictureBox1.Width, PictureBox1.Height)
-        Mato10 = New Bitmap(PictureBox3.Width, PictureBox3.Height)
 
         If 拡大_flag = 1 Then
             gmagx = GMAGx2
             mato = CopyBitmap(Mato10_6)
         Else
-            Dim tokuten_no As Integer = Math.Floor(data1(No).Tokuten)
-            gmagx = GMAGx1(tokuten_no)
+            gmagx = GMAGx1(Math.Floor(data1(No).Tokuten))
             If 本射標的_flag = True Then
                 mato = CopyBitmap(Mato10_1)
             Else
@@ -539,19 +530,15 @@ Partial Public Class Pistol_Target
         Dim mato As Bitmap
 
         Dim dwidth As Integer = PictureBox1.Width
-        Dim dheight As Integer = PictureBox1.Height
 
         zero_x = dwidth / 2
         gmagy = PictureBox3.Width / 11
-        mato = New Bitmap(PictureBox1.Width, PictureBox1.Height)
-        Mato10 = New Bitmap(PictureBox3.Width, PictureBox3.Height)
 
         If 拡大_flag = 1 Then
             gmagx = GMAGx2
             mato = CopyBitmap(Mato10_6)
         Else
-            Dim tokuten_no As Integer = Math.Floor(data1(No).Tokuten)
-            gmagx = GMAGx1(tokuten_no)
+            gmagx = GMAGx1(Math.Floor(data1(No).Tokuten))
             If 本射標的_flag = True Then
                 mato = CopyBitmap(Mato10_1)
             Else
@@ -646,7 +633,6 @@ Partial Public Class Pistol_Target
     ''' the text is set only after Open succeeds.
     ''' </summary>
     Private Sub 接続_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 接続_Button.Click
-        Dim str As String
         Dim dt As DateTime = DateTime.Now
 
         If SerialPort1.IsOpen Then
@@ -686,7 +672,6 @@ Partial Public Class Pistol_Target
     ''' Same toggle as 接続_Button_Click, callable without a click event.
     ''' </summary>
     Private Sub 接続()
-        Dim str As String
         Dim dt As DateTime = DateTime.Now
 
         If SerialPort1.IsOpen Then
@@ -744,7 +729,6 @@ Partial Public Class Pistol_Target
     ''' The parser is chosen again for every line from the rifle checkbox.
     ''' </summary>
     Private Sub RcvDataToTextBox(ByVal data As String)
-        Dim Rcvcmd(6) As String
         If ライフル_CheckBox.Checked = False Then
             Call Pistol_RcvData(data)
         Else
@@ -758,7 +742,6 @@ Partial Public Class Pistol_Target
     ''' </summary>
     Private Sub Pistol_RcvData(ByVal data As String)
         Dim i As Integer
-        Dim str As String
         Dim tokuten As Decimal
         Dim xpos As Double
         Dim ypos As Double
@@ -797,8 +780,7 @@ Partial Public Class Pistol_Target
                     End If
                 End If
                 If Rcvcmd(0) IsNot Nothing Then
-                    Dim getTokutenLength As Integer = Rcvcmd(0).Length
-                    If getTokutenLength = 4 Then '得点が3桁の時、100点と出力する
+                    If Rcvcmd(0).Length = 4 Then '得点が3桁の時、100点と出力する
                         ' Example: "10.4" becomes "10.".
                         Rcvcmd(0) = Rcvcmd(0).Substring(0, 3)
                         Tokuten_TextBox4.Text = Rcvcmd(0).Substring(0, 3)

@@ -118,19 +118,17 @@ Partial Public Class Pistol_Target
     Private Sub 着弾点表示3(ByRef No As Integer)
 
         Dim X0, C1S, C2S, S1, S2 As Integer
-        Dim C1, C2 As Single
-        Dim W, H As Integer
+        Dim C1 As Single
+        Dim W As Integer
         Dim G As Single
 
         W = Me.PictureBox1.Width
-        H = Me.PictureBox1.Height
 
         X0 = CInt(W / 2)
         ' Any exception in this block, such as an index outside data1, data2 or GMAGx1, is
         ' swallowed and leaves the boxes showing their previous image.
         Try
             Dim mapBuffer1 As Bitmap
-            Dim GraphBuffer As Bitmap
 
             ' In enlarged mode the dot size doubles and every shot uses the fixed GMAGx2 scale.
             ' Otherwise the face depends on whether the match or the sighting target is selected.
@@ -151,20 +149,15 @@ Partial Public Class Pistol_Target
 
             End If
 
-            GraphBuffer = CopyBitmap(Graph3)
-
             Dim TempGraphics As Graphics = Graphics.FromImage(mapBuffer1)
-            Dim TempGraphics2 As Graphics = Graphics.FromImage(GraphBuffer)
 
             ' Only the last ten shots are shown. For No = 15 the loop draws shots 14 down to 6 in
             ' black, then shot 15 in red. For No ≤ 10 it goes down to shot 1, so index 0 is never
             ' drawn.
             If No > 10 Then
-                C1S = No - 1
                 C2S = No - 9
 
             Else
-                C1S = No - 1
                 C2S = 1
 
             End If
@@ -220,7 +213,6 @@ Partial Public Class Pistol_Target
             TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
 
             TempGraphics.Dispose()
-            TempGraphics2.Dispose()
 
 
             ' Both boxes receive the same Bitmap instance.
@@ -240,15 +232,13 @@ Partial Public Class Pistol_Target
 
         Dim X0, S1, S2 As Integer
         Dim C1, G As Single
-        Dim W, H As Integer
+        Dim W As Integer
 
         W = Me.PictureBox1.Width
-        H = Me.PictureBox1.Height
 
         X0 = CInt(W / 2)
         Try
             Dim mapBuffer1 As Bitmap
-            Dim GraphBuffer As Bitmap
 
             If 拡大_flag = 1 Then
                 C1 = CSng((W / 180) * 2)
@@ -265,10 +255,7 @@ Partial Public Class Pistol_Target
 
             End If
 
-            GraphBuffer = CopyBitmap(Graph3)
-
             Dim TempGraphics As Graphics = Graphics.FromImage(mapBuffer1)
-            Dim TempGraphics2 As Graphics = Graphics.FromImage(GraphBuffer)
 
             If 拡大_flag = 1 Then
                 G = CSng(GMAGx2)
@@ -286,7 +273,6 @@ Partial Public Class Pistol_Target
             TempGraphics.FillEllipse(Brushes.Red, S2 - 3 * C1, S1 - 3 * C1, 6 * C1, 6 * C1)
 
             TempGraphics.Dispose()
-            TempGraphics2.Dispose()
 
 
             PictureBox1.Image = mapBuffer1
@@ -328,7 +314,6 @@ Partial Public Class Pistol_Target
         s = New Font("MS UI Gothic", 12)
         Gr1.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 6 + 18
-        S1 = CInt(X0 - (6 + I) * C1)
         ' The gray disc has radius 30 units, the same as the ring at I = 24, so rings with I < 24
         ' are drawn white on gray and the rest black on white.
         Gr1.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
@@ -336,7 +321,6 @@ Partial Public Class Pistol_Target
         I = 0
         ' Rings are 8 units apart in radius: 6, 14, 22, up to 78, ten rings in all.
         Do While I <= 72
-            S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
                 Gr1.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
@@ -348,8 +332,6 @@ Partial Public Class Pistol_Target
             I = I + 8
         Loop
 
-
-        I = 0
 
         S1 = 10
         Dim J As Single
@@ -422,12 +404,10 @@ Partial Public Class Pistol_Target
         Gr3 = Graphics.FromImage(Mato10_1_S)
         Gr3.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 24
-        S1 = CInt(X0 - (6 + I) * C1)
         Gr3.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
         Gr3.DrawEllipse(Pens.White, X0 - 6 * C1 / 2, X0 - 6 * C1 / 2, 6 * C1, 6 * C1)       '中心線の追加
         I = 0
         Do While I <= 72
-            S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
                 Gr3.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
@@ -439,8 +419,6 @@ Partial Public Class Pistol_Target
             I = I + 8
         Loop
 
-
-        I = 0
 
         S1 = 10
         J = 0
@@ -515,11 +493,9 @@ Partial Public Class Pistol_Target
         s = New Font("MS UI Gothic", 12)
         Gr1.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 48
-        S1 = CInt(X0 - (6 + I) * C1)
         Gr1.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
         I = 0
         Do While I <= 72
-            S1 = CInt(X0 - (6 + I) * C1)
             If I < 6 * 8 Then
 
                 Gr1.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
@@ -531,8 +507,6 @@ Partial Public Class Pistol_Target
             I = I + 8
         Loop
 
-
-        I = 0
 
         S1 = 10
         Dim J As Single
@@ -599,12 +573,10 @@ Partial Public Class Pistol_Target
         Gr3 = Graphics.FromImage(Mato10_1_S)
         Gr3.FillRectangle(Brushes.White, 0, 0, W, H)
         I = 24
-        S1 = CInt(X0 - (6 + I) * C1)
         Gr3.FillEllipse(Brushes.Gray, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
         Gr3.DrawEllipse(Pens.White, X0 - 6 * C1 / 2, X0 - 6 * C1 / 2, 6 * C1, 6 * C1)       '中心線の追加
         I = 0
         Do While I <= 72
-            S1 = CInt(X0 - (6 + I) * C1)
             If I < 24 Then
 
                 Gr3.DrawEllipse(Pens.White, X0 - (6 + I) * C1, X0 - (6 + I) * C1, (6 + I) * C1 * 2, (6 + I) * C1 * 2)
@@ -616,8 +588,6 @@ Partial Public Class Pistol_Target
             I = I + 8
         Loop
 
-
-        I = 0
 
         S1 = 10
         J = 0

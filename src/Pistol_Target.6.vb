@@ -8,7 +8,6 @@ Partial Public Class Pistol_Target
     ''' Switches to match shots. It redraws the last recorded shot and sends "R" to the target.
     ''' </summary>
     Private Sub 本射_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 本射_Button.Click
-        Dim lastError As System.Exception
         試射_Button.BackColor = Color.LightGray
         本射_Button.BackColor = Color.Orange
         本射_flag = True
@@ -32,7 +31,6 @@ Partial Public Class Pistol_Target
         Try
             SerialPort1.Write("R")
         Catch ex1 As Exception
-            lastError = ex1
         End Try
     End Sub
 
@@ -632,7 +630,6 @@ Partial Public Class Pistol_Target
             仮弾数 = 1
         End If
         弾数2_TextBox.Text = 仮弾数.ToString()
-        得点2_TextBox.Text = data1(仮弾数).Tokuten
         得点2_TextBox.Text = data1(仮弾数).Tokuten.ToString("F1")
 
         軌跡再表示(仮弾数, 0)

@@ -1,7 +1,6 @@
 Option Explicit On
 
 Imports System.Drawing.Drawing2D
-Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
 Partial Public Class Pistol_Target
     Inherits System.Windows.Forms.Form
@@ -568,7 +567,6 @@ Partial Public Class Pistol_Target
     '得点印刷
     Private Sub 得点印刷()
 
-        Dim set_no As Integer = 0
         Dim 本射_str As String
 
         Dim i As Integer = 0
@@ -598,7 +596,6 @@ Partial Public Class Pistol_Target
                 ' whose data1 value exceeds 10.39.
                 If Tkt > 10.39 Then
                     Print_Text("   X")
-                    set_no = set_no + 1
                 End If
             End If
 

@@ -340,7 +340,6 @@ Partial Public Class Pistol_Target
         Dim Mikadume1, Mikadume2, Mikadume3, Mikadume4 As Decimal
         Dim Mikadume50, Mikadume60 As Decimal
         Dim MaxHeatNumber As Integer
-        Dim ss As String = ""
 
         Dim ofd As New OpenFileDialog()
 
@@ -488,7 +487,6 @@ Partial Public Class Pistol_Target
     Private Sub 保存ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 保存ToolStripMenuItem.Click
 
         'ファイル書き込み内容作成
-        Dim 日付 As Date = Date.Now
         Dim dataEnc As System.Text.Encoding
 
         Dim sfd As New SaveFileDialog()

@@ -53,9 +53,6 @@ Partial Public Class Pistol_Target
         Dim xx1 As Integer
         xx1 = 0 'syoutokuten2
 
-        Dim syoutokuten22 As Integer = 0
-        Dim x3 As Decimal
-        x3 = 0
         Dim sever As Integer
         Dim s3 As Decimal
 
@@ -174,9 +171,6 @@ Partial Public Class Pistol_Target
             syoutokuten2 = syoutokuten2 + sup
             syoutokuten1 = syoutokuten1 + xx
 
-            syoutokuten22 = syoutokuten22 + sup
-            x3 = x3 + xx
-
             If yy <= 9 Then 印刷_TextBox.AppendText(kuuhaku(1))
             印刷_TextBox.AppendText(kuuhaku(2) + yy.ToString() + kuuhaku(4) + SS + kuuhaku(4) + x1)
             If xx > 10.39 Then
@@ -228,10 +222,7 @@ Partial Public Class Pistol_Target
     ''' PadRight throw ArgumentOutOfRangeException.
     ''' </summary>
     Function kuuhaku(ByVal no As Integer) As String
-        Dim x As String = ""
-        Dim X1 As String = ""
-        x = X1.PadRight(no)
-        Return x
+        Return "".PadRight(no)
     End Function
 
     ''' <summary>

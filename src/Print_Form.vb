@@ -34,7 +34,6 @@ Public Class Print_Form
         Dim sup As Integer
         Dim a As Integer
         Dim b As Integer
-        Dim hikaku As Integer
 
         haba = PictureBox1.Width
         tate = PictureBox1.Height
@@ -47,14 +46,12 @@ Public Class Print_Form
         myGraphics2.DrawRectangle(Pens.Black, 0, 0, haba, tate)
 
         yy = 24
-        hikaku = ta_xpos - (6 + yy) * taihi
         myGraphics2.FillEllipse(Brushes.Gray, ta_xpos - (6 + yy) * taihi, ta_xpos - (6 + yy) * taihi, (6 + yy) * taihi * 2, (6 + yy) * taihi * 2)
         myGraphics2.DrawEllipse(Pens.White, ta_xpos - 6 * taihi / 2, ta_xpos - 6 * taihi / 2, 6 * taihi, 6 * taihi)
 
         ' Draws ten rings with radii from 6 to 78 units in steps of 8. The rings inside the
         ' 30-unit grey disc are drawn white.
         For j As Integer = 0 To 40 + 32 Step 8
-            hikaku = ta_xpos - (6 + j) * taihi
             If j < 24 Then
                 myGraphics2.DrawEllipse(Pens.White, ta_xpos - (6 + j) * taihi, ta_xpos - (6 + j) * taihi, (6 + j) * taihi * 2, (6 + j) * taihi * 2)
             Else
