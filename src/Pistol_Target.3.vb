@@ -297,7 +297,7 @@ Partial Public Class Pistol_Target
             Directory.CreateDirectory(Log_TextBox.Text)
         End If
 
-        ' KeyPreview lets Form1_KeyUp see F1, F2, R and S even while a child control has focus.
+        ' KeyPreview lets Pistol_Target_KeyUp see F1, F2, R and S even while a child control has focus.
         KeyPreview = True
     End Sub
 
@@ -665,7 +665,7 @@ Partial Public Class Pistol_Target
         End If
     End Sub
 
-    Private Sub Form1_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub Pistol_Target_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' KeyData includes modifier keys, so Shift+R or Ctrl+F1 match none of these branches.
         If (e.KeyData = Keys.F1) Then
 

@@ -111,7 +111,7 @@ Partial Public Class Pistol_Target
         Dim x0101 As Integer, x0102 As Integer
         Dim y0101 As Integer, y0102 As Integer
         Dim x0201 As Integer, x0202 As Integer
-        Dim Mato10 As Bitmap
+        Dim graph As Bitmap
         Dim gmagx As Double
         Dim gmagy As Double
         Dim mato As Bitmap
@@ -140,19 +140,19 @@ Partial Public Class Pistol_Target
         ' cover about the same width leftward from gpos = 10/11 of the graph width: 74 segments ×
         ' 6 = 444 px, 38 × 12 = 456 px, 19 × 24 = 456 px.
         If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
-            Mato10 = CopyBitmap(Graph3)
+            graph = CopyBitmap(Graph3)
             i = 0
             last_i = 74
             end_i = 6
             gpos = gmagy * 10
         ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
-            Mato10 = CopyBitmap(Graph2)
+            graph = CopyBitmap(Graph2)
             i = 7
             last_i = 45
             end_i = 12
             gpos = gmagy * 10
         Else '800msec
-            Mato10 = CopyBitmap(Graph1)
+            graph = CopyBitmap(Graph1)
             i = 11
             last_i = 30
             end_i = 24
@@ -160,7 +160,7 @@ Partial Public Class Pistol_Target
         End If
 
         g1 = Graphics.FromImage(mato)
-        g2 = Graphics.FromImage(Mato10)
+        g2 = Graphics.FromImage(graph)
 
         ' Example: zero_x = 200, gmagx = 2, Xpos = 250, Ypos = 250 gives x = 200 + 2.5 × 2 = 205
         ' and y = 200 − 5 = 195, so positive Y is drawn upward. Both axes are centred on half of
@@ -220,7 +220,7 @@ Partial Public Class Pistol_Target
         g2.Dispose()
 
         PictureBox2.Image = mato
-        PictureBox3.Image = Mato10
+        PictureBox3.Image = graph
     End Sub
 
     ''' <summary>
@@ -312,7 +312,7 @@ Partial Public Class Pistol_Target
         Dim zero_x As Integer
         Dim y0101 As Integer, y0102 As Integer
         Dim x0201 As Integer, x0202 As Integer
-        Dim Mato10 As Bitmap
+        Dim graph As Bitmap
         Dim gmagx As Double
         Dim gmagy As Double
 
@@ -326,24 +326,24 @@ Partial Public Class Pistol_Target
         End If
 
         If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
-            Mato10 = CopyBitmap(Graph3)
+            graph = CopyBitmap(Graph3)
             i = 0
             last_i = 74
             end_i = 6
         ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
-            Mato10 = CopyBitmap(Graph2)
+            graph = CopyBitmap(Graph2)
             i = 7
             last_i = 45
             end_i = 12
         Else '800msec
-            Mato10 = CopyBitmap(Graph1)
+            graph = CopyBitmap(Graph1)
             i = 11
             last_i = 30
             end_i = 24
         End If
         gpos = gmagy * 10
 
-        g2 = Graphics.FromImage(Mato10)
+        g2 = Graphics.FromImage(graph)
 
         Do While True
             x0201 = Xpos_T(軌跡位置(i))
@@ -366,7 +366,7 @@ Partial Public Class Pistol_Target
         Loop
         g2.Dispose()
 
-        PictureBox3.Image = Mato10
+        PictureBox3.Image = graph
     End Sub
 
     ''' <summary>
@@ -405,7 +405,7 @@ Partial Public Class Pistol_Target
         Dim x0101 As Integer, x0102 As Integer
         Dim y0101 As Integer, y0102 As Integer
         Dim x0201 As Integer, x0202 As Integer
-        Dim Mato10 As Bitmap
+        Dim graph As Bitmap
         Dim gmagx As Double
         Dim gmagy As Double
         Dim mato As Bitmap
@@ -430,19 +430,19 @@ Partial Public Class Pistol_Target
         ' 200 msec walks 74 → 0, 74 segments × 6 from x = 6. 400 msec walks 45 → 6, 39 × 12 from
         ' −6. 800 msec walks 30 → 10, 20 × 24 from −6.
         If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
-            Mato10 = CopyBitmap(Graph3)
+            graph = CopyBitmap(Graph3)
             last_i = 0
             i = 74
             end_i = 6
             gpos = 6
         ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
-            Mato10 = CopyBitmap(Graph2)
+            graph = CopyBitmap(Graph2)
             last_i = 6
             i = 45
             end_i = 12
             gpos = -6
         Else '800msec
-            Mato10 = CopyBitmap(Graph1)
+            graph = CopyBitmap(Graph1)
             last_i = 10
             i = 30
             end_i = 24
@@ -450,7 +450,7 @@ Partial Public Class Pistol_Target
         End If
 
         g1 = Graphics.FromImage(mato)
-        g2 = Graphics.FromImage(Mato10)
+        g2 = Graphics.FromImage(graph)
 
         x0101 = -data1(No).Xpos
         y0101 = data1(No).Ypos
@@ -501,7 +501,7 @@ Partial Public Class Pistol_Target
                 Exit Do
             End If
             PictureBox2.Image = mato
-            PictureBox3.Image = Mato10
+            PictureBox3.Image = graph
             SleepDoEvents(Time)
         Loop
         g1.Dispose()
@@ -524,7 +524,7 @@ Partial Public Class Pistol_Target
         Dim x0101 As Integer, x0102 As Integer
         Dim y0101 As Integer, y0102 As Integer
         Dim x0201 As Integer, x0202 As Integer
-        Dim Mato10 As Bitmap
+        Dim graph As Bitmap
         Dim gmagx As Double
         Dim gmagy As Double
         Dim mato As Bitmap
@@ -547,19 +547,19 @@ Partial Public Class Pistol_Target
         End If
 
         If 表示時間_ComboBox.SelectedIndex <= 0 Then '200msec
-            Mato10 = CopyBitmap(Graph3)
+            graph = CopyBitmap(Graph3)
             last_i = 0
             i = 74
             end_i = 6
             gpos = 6
         ElseIf 表示時間_ComboBox.SelectedIndex = 1 Then '400msec
-            Mato10 = CopyBitmap(Graph2)
+            graph = CopyBitmap(Graph2)
             last_i = 6
             i = 45
             end_i = 12
             gpos = -6
         Else '800msec
-            Mato10 = CopyBitmap(Graph1)
+            graph = CopyBitmap(Graph1)
             last_i = 10
             i = 30
             end_i = 24
@@ -567,7 +567,7 @@ Partial Public Class Pistol_Target
         End If
 
         g1 = Graphics.FromImage(mato)
-        g2 = Graphics.FromImage(Mato10)
+        g2 = Graphics.FromImage(graph)
 
         x0101 = -data1(No).Xpos
         y0101 = data1(No).Ypos
@@ -620,7 +620,7 @@ Partial Public Class Pistol_Target
             End If
             PictureBox1.Image = mato
             PictureBox2.Image = mato
-            PictureBox3.Image = Mato10
+            PictureBox3.Image = graph
             SleepDoEvents(Time)
         Loop
         g1.Dispose()

@@ -43,8 +43,8 @@ Partial Public Class Pistol_Target
 
         Dim MaxHeatNumber, l_b As Integer
 
-        Dim Mikadume1, Mikadume2, Mikadume3, Mikadume4 As Decimal
-        Dim Mikadume50, Mikadume60 As Decimal
+        Dim 合計点数10, 合計点数20, 合計点数30, 合計点数40 As Decimal
+        Dim 合計点数50, 合計点数60 As Decimal
         Dim X10, X20, X30, X40, X50, X60 As Integer
 
 
@@ -165,22 +165,22 @@ Partial Public Class Pistol_Target
         ' Series k sums shots 10k-9 to 10k, and data1 is read up to index 60 whatever the event.
         For MaxHeatNumber = 1 To 10
             If ファイナルCheckBox.Checked = True Then
-                Mikadume1 += data1(MaxHeatNumber).Tokuten
-                Mikadume2 += data1(MaxHeatNumber + 10).Tokuten
-                Mikadume3 += data1(MaxHeatNumber + 20).Tokuten
-                Mikadume4 += data1(MaxHeatNumber + 30).Tokuten
-                Mikadume50 += data1(MaxHeatNumber + 40).Tokuten
-                Mikadume60 += data1(MaxHeatNumber + 50).Tokuten
+                合計点数10 += data1(MaxHeatNumber).Tokuten
+                合計点数20 += data1(MaxHeatNumber + 10).Tokuten
+                合計点数30 += data1(MaxHeatNumber + 20).Tokuten
+                合計点数40 += data1(MaxHeatNumber + 30).Tokuten
+                合計点数50 += data1(MaxHeatNumber + 40).Tokuten
+                合計点数60 += data1(MaxHeatNumber + 50).Tokuten
 
             Else
                 ' Whole scoring floors each shot before adding. So 10.4 and 9.8 total 19, not the
                 ' 20 that flooring their 20.2 sum would give.
-                Mikadume1 += Math.Floor(data1(MaxHeatNumber).Tokuten)
-                Mikadume2 += Math.Floor(data1(MaxHeatNumber + 10).Tokuten)
-                Mikadume3 += Math.Floor(data1(MaxHeatNumber + 20).Tokuten)
-                Mikadume4 += Math.Floor(data1(MaxHeatNumber + 30).Tokuten)
-                Mikadume50 += Math.Floor(data1(MaxHeatNumber + 40).Tokuten)
-                Mikadume60 += Math.Floor(data1(MaxHeatNumber + 50).Tokuten)
+                合計点数10 += Math.Floor(data1(MaxHeatNumber).Tokuten)
+                合計点数20 += Math.Floor(data1(MaxHeatNumber + 10).Tokuten)
+                合計点数30 += Math.Floor(data1(MaxHeatNumber + 20).Tokuten)
+                合計点数40 += Math.Floor(data1(MaxHeatNumber + 30).Tokuten)
+                合計点数50 += Math.Floor(data1(MaxHeatNumber + 40).Tokuten)
+                合計点数60 += Math.Floor(data1(MaxHeatNumber + 50).Tokuten)
             End If
 
             ' The X count compares the raw decimal score with X点 in both scoring modes.
@@ -205,16 +205,16 @@ Partial Public Class Pistol_Target
         Next
 
         If ファイナルCheckBox.Checked = True Then
-            合計点数10_TextBox.Text = Mikadume1.ToString("F1")
-            合計点数20_TextBox.Text = Mikadume2.ToString("F1")
-            合計点数30_TextBox.Text = Mikadume3.ToString("F1")
-            合計点数40_TextBox.Text = Mikadume4.ToString("F1")
+            合計点数10_TextBox.Text = 合計点数10.ToString("F1")
+            合計点数20_TextBox.Text = 合計点数20.ToString("F1")
+            合計点数30_TextBox.Text = 合計点数30.ToString("F1")
+            合計点数40_TextBox.Text = 合計点数40.ToString("F1")
 
         Else
-            合計点数10_TextBox.Text = Mikadume1.ToString
-            合計点数20_TextBox.Text = Mikadume2.ToString
-            合計点数30_TextBox.Text = Mikadume3.ToString
-            合計点数40_TextBox.Text = Mikadume4.ToString
+            合計点数10_TextBox.Text = 合計点数10.ToString
+            合計点数20_TextBox.Text = 合計点数20.ToString
+            合計点数30_TextBox.Text = 合計点数30.ToString
+            合計点数40_TextBox.Text = 合計点数40.ToString
 
         End If
 
@@ -228,9 +228,9 @@ Partial Public Class Pistol_Target
         If 競技名 = 0 Then
 
             If ファイナルCheckBox.Checked = True Then
-                合計点数50_TextBox.Text = Mikadume50.ToString("F1")
-                合計点数60_TextBox.Text = Mikadume60.ToString("F1")
-                合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4 + Mikadume50 + Mikadume60).ToString("F1")
+                合計点数50_TextBox.Text = 合計点数50.ToString("F1")
+                合計点数60_TextBox.Text = 合計点数60.ToString("F1")
+                合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40 + 合計点数50 + 合計点数60).ToString("F1")
 
                 ' And does not short-circuit in VB, so data1(61) is read even when 弾数 is below 61.
                 ' data1 must always reach index 61 or this line throws.
@@ -243,9 +243,9 @@ Partial Public Class Pistol_Target
 
             Else
 
-                合計点数50_TextBox.Text = Mikadume50.ToString
-                合計点数60_TextBox.Text = Mikadume60.ToString
-                合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4 + Mikadume50 + Mikadume60).ToString
+                合計点数50_TextBox.Text = 合計点数50.ToString
+                合計点数60_TextBox.Text = 合計点数60.ToString
+                合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40 + 合計点数50 + 合計点数60).ToString
 
                 If (弾数 >= 61) And (data1(61).Tokuten <> 0) Then
                     点数61_TextBox1.Text = Math.Floor(data1(61).Tokuten).ToString
@@ -261,7 +261,7 @@ Partial Public Class Pistol_Target
 
         ElseIf 競技名 = 1 Then
             If ファイナルCheckBox.Checked = True Then
-                合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4).ToString("F1")
+                合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40).ToString("F1")
 
                 ' As above, And evaluates both sides, so data1(41) is read whatever 弾数 is.
                 If (弾数 >= 41) And (data1(41).Tokuten <> 0) Then
@@ -271,7 +271,7 @@ Partial Public Class Pistol_Target
                 End If
 
             Else
-                合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4).ToString
+                合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40).ToString
 
                 If (弾数 >= 41) And (data1(41).Tokuten <> 0) Then
                     点数61_TextBox1.Text = Math.Floor(data1(41).Tokuten).ToString
@@ -337,9 +337,9 @@ Partial Public Class Pistol_Target
 
     Private Sub 開くToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 開くToolStripMenuItem.Click
 
-        Dim Mikadume1, Mikadume2, Mikadume3, Mikadume4 As Decimal
-        Dim Mikadume50, Mikadume60 As Decimal
-        Dim MaxHeatNumber As Integer
+        Dim 合計点数10, 合計点数20, 合計点数30, 合計点数40 As Decimal
+        Dim 合計点数50, 合計点数60 As Decimal
+        Dim stat_point As Integer
 
         Dim ofd As New OpenFileDialog()
 
@@ -371,52 +371,52 @@ Partial Public Class Pistol_Target
                         着弾点表示2(弾数 - 1)
                     End If
 
-                    For MaxHeatNumber = 1 To 10
+                    For stat_point = 1 To 10
                         If ファイナルCheckBox.Checked = True Then
-                            Mikadume1 += data1(MaxHeatNumber).Tokuten
-                            Mikadume2 += data1(MaxHeatNumber + 10).Tokuten
-                            Mikadume3 += data1(MaxHeatNumber + 20).Tokuten
-                            Mikadume4 += data1(MaxHeatNumber + 30).Tokuten
-                            Mikadume50 += data1(MaxHeatNumber + 40).Tokuten
-                            Mikadume60 += data1(MaxHeatNumber + 50).Tokuten
+                            合計点数10 += data1(stat_point).Tokuten
+                            合計点数20 += data1(stat_point + 10).Tokuten
+                            合計点数30 += data1(stat_point + 20).Tokuten
+                            合計点数40 += data1(stat_point + 30).Tokuten
+                            合計点数50 += data1(stat_point + 40).Tokuten
+                            合計点数60 += data1(stat_point + 50).Tokuten
                         Else
-                            Mikadume1 += Math.Floor(data1(MaxHeatNumber).Tokuten)
-                            Mikadume2 += Math.Floor(data1(MaxHeatNumber + 10).Tokuten)
-                            Mikadume3 += Math.Floor(data1(MaxHeatNumber + 20).Tokuten)
-                            Mikadume4 += Math.Floor(data1(MaxHeatNumber + 30).Tokuten)
-                            Mikadume50 += Math.Floor(data1(MaxHeatNumber + 40).Tokuten)
-                            Mikadume60 += Math.Floor(data1(MaxHeatNumber + 50).Tokuten)
+                            合計点数10 += Math.Floor(data1(stat_point).Tokuten)
+                            合計点数20 += Math.Floor(data1(stat_point + 10).Tokuten)
+                            合計点数30 += Math.Floor(data1(stat_point + 20).Tokuten)
+                            合計点数40 += Math.Floor(data1(stat_point + 30).Tokuten)
+                            合計点数50 += Math.Floor(data1(stat_point + 40).Tokuten)
+                            合計点数60 += Math.Floor(data1(stat_point + 50).Tokuten)
                         End If
 
-                        If data1(MaxHeatNumber).Tokuten >= X点 Then
+                        If data1(stat_point).Tokuten >= X点 Then
                             X10 += 1
                         End If
-                        If data1(MaxHeatNumber + 10).Tokuten >= X点 Then
+                        If data1(stat_point + 10).Tokuten >= X点 Then
                             X20 += 1
                         End If
-                        If data1(MaxHeatNumber + 20).Tokuten >= X点 Then
+                        If data1(stat_point + 20).Tokuten >= X点 Then
                             X30 += 1
                         End If
-                        If data1(MaxHeatNumber + 30).Tokuten >= X点 Then
+                        If data1(stat_point + 30).Tokuten >= X点 Then
                             X40 += 1
                         End If
-                        If data1(MaxHeatNumber + 40).Tokuten >= X点 Then
+                        If data1(stat_point + 40).Tokuten >= X点 Then
                             X50 += 1
                         End If
-                        If data1(MaxHeatNumber + 50).Tokuten >= X点 Then
+                        If data1(stat_point + 50).Tokuten >= X点 Then
                             X60 += 1
                         End If
                     Next
                     If ファイナルCheckBox.Checked = True Then
-                        合計点数10_TextBox.Text = Mikadume1.ToString("F1")
-                        合計点数20_TextBox.Text = Mikadume2.ToString("F1")
-                        合計点数30_TextBox.Text = Mikadume3.ToString("F1")
-                        合計点数40_TextBox.Text = Mikadume4.ToString("F1")
+                        合計点数10_TextBox.Text = 合計点数10.ToString("F1")
+                        合計点数20_TextBox.Text = 合計点数20.ToString("F1")
+                        合計点数30_TextBox.Text = 合計点数30.ToString("F1")
+                        合計点数40_TextBox.Text = 合計点数40.ToString("F1")
                     Else
-                        合計点数10_TextBox.Text = Mikadume1.ToString
-                        合計点数20_TextBox.Text = Mikadume2.ToString
-                        合計点数30_TextBox.Text = Mikadume3.ToString
-                        合計点数40_TextBox.Text = Mikadume4.ToString
+                        合計点数10_TextBox.Text = 合計点数10.ToString
+                        合計点数20_TextBox.Text = 合計点数20.ToString
+                        合計点数30_TextBox.Text = 合計点数30.ToString
+                        合計点数40_TextBox.Text = 合計点数40.ToString
                     End If
                     X点10_TextBox.Text = X10.ToString
                     X点20_TextBox.Text = X20.ToString
@@ -425,13 +425,13 @@ Partial Public Class Pistol_Target
 
                     If 競技名 = 0 Then
                         If ファイナルCheckBox.Checked = True Then
-                            合計点数50_TextBox.Text = Mikadume50.ToString("F1")
-                            合計点数60_TextBox.Text = Mikadume60.ToString("F1")
-                            合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4 + Mikadume50 + Mikadume60).ToString("F1")
+                            合計点数50_TextBox.Text = 合計点数50.ToString("F1")
+                            合計点数60_TextBox.Text = 合計点数60.ToString("F1")
+                            合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40 + 合計点数50 + 合計点数60).ToString("F1")
                         Else
-                            合計点数50_TextBox.Text = Mikadume50.ToString
-                            合計点数60_TextBox.Text = Mikadume60.ToString
-                            合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4 + Mikadume50 + Mikadume60).ToString
+                            合計点数50_TextBox.Text = 合計点数50.ToString
+                            合計点数60_TextBox.Text = 合計点数60.ToString
+                            合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40 + 合計点数50 + 合計点数60).ToString
                         End If
                         X点50_TextBox.Text = X50.ToString
                         X点60_TextBox.Text = X60.ToString
@@ -455,9 +455,9 @@ Partial Public Class Pistol_Target
                         X点60_TextBox.Text = ""
 
                         If ファイナルCheckBox.Checked = True Then
-                            合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4).ToString("F1")
+                            合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40).ToString("F1")
                         Else
-                            合計点数_TextBox.Text = (Mikadume1 + Mikadume2 + Mikadume3 + Mikadume4).ToString
+                            合計点数_TextBox.Text = (合計点数10 + 合計点数20 + 合計点数30 + 合計点数40).ToString
                         End If
 
                         If data1(41).Tokuten = 0 Then
@@ -697,41 +697,41 @@ Partial Public Class Pistol_Target
         Dim goukei100 As Decimal
         Dim goukei20 As Integer = 0
         Dim goukei200 As Decimal
-        Dim X10总合計 As Integer = 0
+        Dim X10総合計 As Integer = 0
 
         印刷_TextBox.AppendText(kuuhaku(7) + "得点" + kuuhaku(10) + "X圏" + kuuhaku(3) + "方向" + vbCrLf)
         j = 0
         For i = 1 To 40
             印刷_TextBox.AppendText(l_data(i))
 
-            Dim int16 As Integer = Math.Floor(data1(i).Tokuten)
+            Dim 整数得点 As Integer = Math.Floor(data1(i).Tokuten)
             ' Pads to two characters so columns line up: 9 becomes " 9", 10 stays "10".
-            If int16 > 9 Then
-                s1 = int16.ToString
+            If 整数得点 > 9 Then
+                s1 = 整数得点.ToString
             Else
-                s1 = kuuhaku(1) + int16.ToString
+                s1 = kuuhaku(1) + 整数得点.ToString
             End If
 
-            Dim dec6 As Decimal = data1(i).Tokuten
+            Dim 得点 As Decimal = data1(i).Tokuten
             ' Same padding for the decimal column: 9.9 becomes " 9.9", 10.0 stays "10.0".
-            If dec6 > 9.9 Then
-                s2 = dec6.ToString("F1")
+            If 得点 > 9.9 Then
+                s2 = 得点.ToString("F1")
             Else
-                s2 = kuuhaku(1) + dec6.ToString("F1")
+                s2 = kuuhaku(1) + 得点.ToString("F1")
             End If
 
-            goukei10 += int16
-            goukei100 += dec6
+            goukei10 += 整数得点
+            goukei100 += 得点
 
             ' goukei20 and goukei200 are never reset, unlike the series totals, and they make up
             ' the overall line.
-            goukei20 += int16
-            goukei200 += dec6
+            goukei20 += 整数得点
+            goukei200 += 得点
 
             ' The sheet counts inner tens with the fixed bound 10.39, not X点, so 10.4 counts and
             ' 10.3 does not.
-            If dec6 > 10.39 Then
-                X10总合計 += 1
+            If 得点 > 10.39 Then
+                X10総合計 += 1
             End If
 
             j = j + 1
@@ -777,7 +777,7 @@ Partial Public Class Pistol_Target
         Next
 
         印刷_TextBox.AppendText(vbCrLf)
-        印刷_TextBox.AppendText("総合計" + kuuhaku(1) + goukei20.ToString + kuuhaku(3) + goukei200.ToString("F1") + kuuhaku(3) + "X圏合計" + kuuhaku(1) + X10总合計.ToString)
+        印刷_TextBox.AppendText("総合計" + kuuhaku(1) + goukei20.ToString + kuuhaku(3) + goukei200.ToString("F1") + kuuhaku(3) + "X圏合計" + kuuhaku(1) + X10総合計.ToString)
 
     End Sub
 

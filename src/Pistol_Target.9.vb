@@ -53,10 +53,10 @@ Partial Public Class Pistol_Target
         Dim xx1 As Integer
         xx1 = 0 'syoutokuten2
 
-        Dim sever As Integer
-        Dim s3 As Decimal
+        Dim 総合計 As Integer
+        Dim 総合計_小数 As Decimal
 
-        Dim kounou As Integer = 0
+        Dim X10総合計 As Integer = 0
 
         印刷_TextBox.Text = ""
 
@@ -88,10 +88,10 @@ Partial Public Class Pistol_Target
             ' Inner tens are counted at 10.4 or more. For one-decimal scores this picks the same
             ' shots as the "> 10.39" test that prints the X mark.
             If xx >= 10.4 Then
-                kounou = kounou + 1
+                X10総合計 = X10総合計 + 1
             End If
             If xx2 >= 10.4 Then
-                kounou = kounou + 1
+                X10総合計 = X10総合計 + 1
             End If
             xy = xy + 1
             ' xy counts rows since the last totals. At 10, the series totals for both columns are
@@ -134,8 +134,8 @@ Partial Public Class Pistol_Target
 
                 ' Both columns' series are added to the grand totals before the counters are
                 ' cleared.
-                sever = sever + syoutokuten2 + xx1
-                s3 = s3 + syoutokuten1 + yy1
+                総合計 = 総合計 + syoutokuten2 + xx1
+                総合計_小数 = 総合計_小数 + syoutokuten1 + yy1
 
                 syoutokuten2 = 0
                 syoutokuten1 = 0
@@ -174,7 +174,7 @@ Partial Public Class Pistol_Target
             If yy <= 9 Then 印刷_TextBox.AppendText(kuuhaku(1))
             印刷_TextBox.AppendText(kuuhaku(2) + yy.ToString() + kuuhaku(4) + SS + kuuhaku(4) + x1)
             If xx > 10.39 Then
-                kounou = kounou + 1
+                X10総合計 = X10総合計 + 1
                 印刷_TextBox.AppendText(kuuhaku(3) + "X")
             Else
                 印刷_TextBox.AppendText(kuuhaku(4))
@@ -200,8 +200,8 @@ Partial Public Class Pistol_Target
 
                 印刷_TextBox.AppendText(vbCrLf)
                 印刷_TextBox.AppendText(vbCrLf)
-                sever = sever + syoutokuten2
-                s3 = s3 + syoutokuten1
+                総合計 = 総合計 + syoutokuten2
+                総合計_小数 = 総合計_小数 + syoutokuten1
                 syoutokuten2 = 0
                 syoutokuten1 = 0
                 xy = 0
@@ -213,7 +213,7 @@ Partial Public Class Pistol_Target
         Next
 
         印刷_TextBox.AppendText(vbCrLf)
-        印刷_TextBox.AppendText("総合計" + kuuhaku(1) + sever.ToString() + kuuhaku(3) + s3.ToString("F1") + kuuhaku(3) + kuuhaku(1) + "X圏合計" + kounou.ToString())
+        印刷_TextBox.AppendText("総合計" + kuuhaku(1) + 総合計.ToString() + kuuhaku(3) + 総合計_小数.ToString("F1") + kuuhaku(3) + kuuhaku(1) + "X圏合計" + X10総合計.ToString())
 
     End Sub
 
@@ -283,14 +283,14 @@ Partial Public Class Pistol_Target
     ''' text. data1 must reach index 39, because the loop reads i + 20 with i up to 19.
     ''' </summary>
     Public Sub 印刷ファイル作成2()
-        Dim neko As Integer
+        Dim 行数 As Integer
         Dim yoko As Integer
 
 
         印刷_TextBox.Text = ""
         印刷_TextBox.AppendText("種目: " + 競技名_ComboBox.SelectedItem + "   " + "氏名: " + 選手名_TextBox.Text + vbCrLf)
         印刷_TextBox.AppendText(vbCrLf)
-        neko = 1
+        行数 = 1
         Dim xx1 As Double = 0
         Dim xx3 As Double
         Dim 総合計 As Double = 0
@@ -319,15 +319,15 @@ Partial Public Class Pistol_Target
                 xx1 = xx1 + data1(i).Tokuten
                 xx3 = xx3 + data1(i + 20).Tokuten
                 総合計 = 総合計 + data1(i).Tokuten + data1(i + 20).Tokuten
-                neko = neko + 1
-                ' neko starts at 1 and is reset to 0, so the first totals follow 9 rows and later
+                行数 = 行数 + 1
+                ' 行数 starts at 1 and is reset to 0, so the first totals follow 9 rows and later
                 ' ones follow 10.
-                If neko = 10 Then
+                If 行数 = 10 Then
                     印刷_TextBox.AppendText("合計 " + (xx1).ToString() + "    " + syoukei.ToString())
                     印刷_TextBox.AppendText("                     合計 " + (xx3).ToString() + "    " + syoukei1.ToString() + vbCrLf)
                     印刷_TextBox.AppendText(vbCrLf)
                     印刷_TextBox.AppendText("       得点   X圏                 得点   X圏" + vbCrLf)
-                    neko = 0
+                    行数 = 0
                     xx1 = 0
                     xx3 = 0
                     syoukei = 0
