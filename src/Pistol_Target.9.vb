@@ -85,12 +85,12 @@ Partial Public Class Pistol_Target
             yy1 = yy1 + xx2
             SS = l_data(yy) + kuuhaku(7) + l_data(yy + 40)
             印刷_TextBox.AppendText(SS + vbCrLf)
-            ' Inner tens are counted at 10.4 or more. For one-decimal scores this picks the same
+            ' Inner tens are counted at X点 (10.4) or more. For one-decimal scores this picks the same
             ' shots as the "> 10.39" test that prints the X mark.
-            If xx >= 10.4 Then
+            If xx >= X点 Then
                 X10総合計 = X10総合計 + 1
             End If
-            If xx2 >= 10.4 Then
+            If xx2 >= X点 Then
                 X10総合計 = X10総合計 + 1
             End If
             xy = xy + 1
@@ -301,7 +301,7 @@ Partial Public Class Pistol_Target
             yoko = 39
             For i As Integer = 1 To 19
                 印刷_TextBox.AppendText("  " + i.ToString() + "    " + data1(i).Tokuten.ToString() + "    ")
-                If data1(i).Tokuten >= 10.4 Then
+                If data1(i).Tokuten >= X点 Then
                     印刷_TextBox.AppendText("1   ")
                     syoukei = syoukei + 1
                 Else
@@ -309,7 +309,7 @@ Partial Public Class Pistol_Target
                 End If
 
                 印刷_TextBox.AppendText("                           " + (i + 20).ToString() + "    " + data1(i + 20).Tokuten.ToString() + "    ")
-                If data1(i + 20).Tokuten >= 10.4 Then
+                If data1(i + 20).Tokuten >= X点 Then
                     印刷_TextBox.AppendText("1" + vbCrLf)
                     syoukei1 = syoukei1 + 1
                 Else
