@@ -5,7 +5,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Pistol_Target
     Inherits System.Windows.Forms.Form
 
-    '矢印画像の作成
     Private Sub 方向３表示(ByVal 方向 As Integer)
         ' Values 1 to 12 pick the clock-face arrow drawn in 矢印作成. Zero or any other value shows
         ' 矢印０.
@@ -277,6 +276,8 @@ Partial Public Class Pistol_Target
 
         End Select
     End Sub
+
+    '矢印画像の作成
     Private Sub 矢印作成()
         Dim GedG As Graphics
         Dim pa As Pen

@@ -43,10 +43,6 @@ Partial Public Class Pistol_Target
     Private Print_flag As Integer
     Private Printer_flag As Boolean
     Private PrintingText1 As String
-    ''' <summary>
-    ''' Font is IDisposable as well, so the same rule applies whenever PrintFont1 or printFont is
-    ''' replaced.
-    ''' </summary>
     Private PrintFont1 As System.Drawing.Font
     Private 弾数_Button_flag As Integer
     Private 本射標的_flag As Boolean
